@@ -627,4 +627,17 @@ Public Class BandaSuperior
     Private _logotipo As Logotipo = Logotipo.PIM
     Private _LogoAuto As Boolean = False
 
+    ''' <summary>
+    ''' The text cut at whole words so that it fits the width in the font.
+    ''' </summary>
+    Private Function CadenaSinFraccionar(ByVal ancho As Integer, ByVal texto As String, ByVal fuente As Font) As String
+        Dim resultado As String = ""
+        For Each palabra As String In texto.Split(" "c)
+            Dim prueba As String = If(resultado = "", palabra, resultado & " " & palabra)
+            If TextRenderer.MeasureText(prueba, fuente).Width > ancho Then Exit For
+            resultado = prueba
+        Next
+        Return resultado
+    End Function
+
 End Class

@@ -121,7 +121,7 @@ Public Class BarraSup
             Return BotonImprimir.Visible
         End Get
         Set(ByVal value As Boolean)
-            BotonImprimir.Visible = False
+            BotonImprimir.Visible = value
         End Set
     End Property
 #End Region

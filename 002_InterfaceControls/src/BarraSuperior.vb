@@ -51,6 +51,8 @@ Public Class BarraSuperior
         Temporal = 10
         Ayuda = 2
         Otros = 3
+        Aceptar = Ok
+        BotonIzq = 4
     End Enum
 
 #Region "Procesamientos para la barra"
@@ -102,6 +104,8 @@ Public Class BarraSuperior
         Emergente = 1
         Popup = 2
         NormalSinParametros = 3
+        gradiente = 4
+        Secundario = 5
     End Enum
 
     Public Sub New(ByVal formulario As System.Windows.Forms.Form, _
@@ -464,7 +468,7 @@ Public Class BarraSuperior
         If nomDial Is Nothing Then nomDial = _nombreDialogo
 
         Dim listP As Object
-        listP = registrowin.Leo_lista_valores(nomDial & "\Parametros")
+        listP = registrowin.Leo_lista_valores(nomDial & "\Parametros", , , True)
         If Not listP Is Nothing Then
             For Each reg In listP
                 Dim elparam As New DatosControl
@@ -654,9 +658,9 @@ Public Class BarraSuperior
                     _Formulario.AllowTransparency = False
                     NuevoX = registrowin.Leer_Valor(direcc, "x")
                     NuevoY = registrowin.Leer_Valor(direcc, "y")
-                    NuevoAncho = registrowin.Leer_Valor(direcc, "Ancho")
-                    NuevoAlto = registrowin.Leer_Valor(direcc, "Alto")
-                    NuevoEstado = registrowin.Leer_Valor(direcc, "Estado")
+                    NuevoAncho = registrowin.Leer_Valor(direcc, "ancho")
+                    NuevoAlto = registrowin.Leer_Valor(direcc, "alto")
+                    NuevoEstado = registrowin.Leer_Valor(direcc, "estado")
 
                     rect.X = NuevoX
                     rect.Y = NuevoY
@@ -710,7 +714,7 @@ Public Class BarraSuperior
             '++++++++++++++++++++++++++++++++++
             '       TAB CONTROLS
             '++++++++++++++++++++++++++++++++++
-            lp = registrowin.Leo_lista_valores(direcc & "\TabControl")
+            lp = registrowin.Leo_lista_valores(direcc & "\TabControl", , , True)
             Dim cont2 As Windows.Forms.TabControl
             If Not lp Is Nothing Then
                 For Each reg In lp
@@ -724,7 +728,7 @@ Public Class BarraSuperior
             '++++++++++++++++++++++++++++++++++
             '       SPLITCONTAINER
             '++++++++++++++++++++++++++++++++++
-            lp2 = registrowin.Leo_lista_valores(direcc & "\SplitContainer")
+            lp2 = registrowin.Leo_lista_valores(direcc & "\SplitContainer", , , True)
             Dim cont3 As Windows.Forms.SplitContainer
             If Not lp2 Is Nothing Then
                 For Each reg In lp2
@@ -738,7 +742,7 @@ Public Class BarraSuperior
             '++++++++++++++++++++++++++++++++++
             '       SPLITCONTAINER Collapsed
             '++++++++++++++++++++++++++++++++++
-            lp2 = registrowin.Leo_lista_valores(direcc & "\SplitContainerCollapsed")
+            lp2 = registrowin.Leo_lista_valores(direcc & "\SplitContainerCollapsed", , , True)
             Dim cont4 As Windows.Forms.SplitContainer
             If Not lp2 Is Nothing Then
                 For Each reg In lp2

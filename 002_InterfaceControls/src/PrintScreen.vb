@@ -25,7 +25,7 @@ Public Class PrintScreen
     End Sub
 
     Private Sub PrintScreen_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
-        GlobalFont = Me.getGlobalFont
+        GlobalFont = getGlobalFont(Me)
         Me.Font = New Font(Me.GlobalFont, Me.Font.Size, Me.Font.Style)
         guardar.Font = Me.Font
         Imprimir.Font = Me.Font

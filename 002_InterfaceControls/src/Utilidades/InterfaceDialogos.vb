@@ -13,6 +13,7 @@ Public Class InterfaceDialogos
     Public Shared AzulLabel As Color = Color.FromArgb(0, 159, 227)
     Public Shared Negro As Color = Color.FromArgb(26, 39, 50)
     Public Shared Gris As Color = Color.FromArgb(237, 237, 237)
+    Public Shared verde As Color = Color.FromArgb(144, 206, 0)
 
     Private Border As Integer
     ''' <summary>

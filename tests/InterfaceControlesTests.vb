@@ -1,0 +1,160 @@
+Public Class BarraEstadoTests
+    <Fact>
+    Public Sub SusBotonesAvisanConOkSalirYOtros()
+        Using f As New Form
+            Dim barra As New BarraEstado With {._ARK_ShowBotonAceptar = True, ._ARK_ShowBotoncancelar = True, ._ARK_ShowBotonGuardar = True, .Dock = DockStyle.Bottom}
+            f.Controls.Add(barra)
+            f.Show()
+            Dim recibidos As New List(Of BarraSuperior.BotonMarcado)
+            AddHandler barra.BotonPinchado, Sub(b) recibidos.Add(b)
+            For Each nombre In {"Aceptar", "Cancelar", "Guardar"}
+                Dim boton As Button = Field(barra, "_" & nombre)
+                Assert.True(boton.Visible)
+                boton.PerformClick()
+            Next
+            Assert.Equal(New BarraSuperior.BotonMarcado() {BarraSuperior.BotonMarcado.Ok, BarraSuperior.BotonMarcado.Salir, BarraSuperior.BotonMarcado.Otros}, recibidos.ToArray())
+        End Using
+    End Sub
+End Class
+
+Public Class BandaSuperiorTests
+    <Fact>
+    Public Sub PintaTituloYDescripcion()
+        Dim banda As New BandaSuperior With {.Size = New Size(400, 80), .BackColor = Color.White, .BackColor2 = Color.White, ._ARK_Logotipo = BandaSuperior.Logotipo.Quasario}
+        Dim vacia = Colores(Pintar(banda))
+        banda.Titulo = "Buscador de soluciones"
+        Dim conTitulo = Colores(Pintar(banda))
+        banda.Descripcion = "Elija una solucion para el muro"
+        Dim conDescripcion = Colores(Pintar(banda))
+        Assert.NotEqual(vacia.Count, conTitulo.Count)
+        Assert.False(conDescripcion.SetEquals(conTitulo))
+    End Sub
+End Class
+
+Public Class CasillaTextoTests
+    <Fact>
+    Public Sub FormateaSegunElTipo()
+        Dim real As New CasillaTexto With {._ARK_TipoDato = CasillaTexto.TipoDato.Real, ._ARK_Numero_Decimales = 2, .valorDecimal = "."}
+        real.Text = "3.14159"
+        Assert.Equal("3.14", real.Text)
+        Assert.Equal(3.14F, real.GetSingle())
+        Dim entero As New CasillaTexto With {._ARK_TipoDato = CasillaTexto.TipoDato.Entero}
+        entero.Text = "7.6"
+        Assert.Equal("8", entero.Text)
+        entero.Text = "abc"
+        Assert.Equal(0.0F, entero.GetSingle())
+    End Sub
+
+    <Fact>
+    Public Sub ElDeslizadorSumaYRestaDentroDeLosLimites()
+        Dim caja As New CasillaTexto With {._ARK_TipoDato = CasillaTexto.TipoDato.Real, ._ARK_Numero_Decimales = 1, .valorDecimal = ".",
+                                          ._ARK_MinimunValue = 0, ._ARK_MaximunValue = 2, ._ARK_IncrementoSlider = 0.5}
+        Dim valores As New List(Of Single)
+        AddHandler caja.SliderCambiado, Sub(v) valores.Add(v)
+        caja.Text = "1.5"
+        Dim mas As New PictureBox With {.Name = "ADD"}
+        Dim menos As New PictureBox With {.Name = "DEL"}
+        caja.GetType().GetProperty("_botonAdd", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(caja, mas)
+        caja.GetType().GetProperty("_botonDel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(caja, menos)
+        Raise(mas, "OnMouseDown", Mouse())
+        Pump(400)
+        Raise(mas, "OnMouseUp", Mouse())
+        Assert.Equal("2.0", caja.Text)
+        Assert.Equal(2.0F, valores.Last())
+        valores.Clear()
+        Raise(menos, "OnMouseDown", Mouse())
+        Pump(400)
+        Raise(menos, "OnMouseUp", Mouse())
+        Assert.Equal("0.0", caja.Text)
+        Assert.Equal({1.5F, 1.0F, 0.5F, 0.0F}, valores.Take(4))
+    End Sub
+End Class
+
+Public Class CatalogosTests
+    <Fact>
+    Public Sub DobleClicDaElIdDelItem()
+        Dim catalogo As New Catalogos
+        Dim item As New ItemCatalogo("T-11", "", "Tabique")
+        catalogo.items = New Dictionary(Of String, ItemCatalogo) From {{"clave", item}}
+        Assert.True(catalogo.CargarCatalago())
+        Dim codigo As String = Nothing
+        AddHandler catalogo.ItemDoubleclick, Sub(s, c) codigo = c
+        Raise(item, "OnDoubleClick")
+        Assert.Equal("T-11", codigo)
+        Assert.Same(item, catalogo.Controls(0))
+        Assert.False(New Catalogos().CargarCatalago())
+    End Sub
+End Class
+
+Public Class CtlProgressBarTests
+    <Fact>
+    Public Sub AvanzaYSumaAlTotalAlLlenarse()
+        Dim barra As New CtlProgressBar
+        barra.SetValues(False, "paso", 3, 0, 1, 10, 0, 2)
+        Dim parcial As ProgressBar = Field(barra, "_BarraParcial")
+        Dim total As ProgressBar = Field(barra, "_BarraTotal")
+        Dim porcentaje As Label = Field(barra, "_Porcentaje")
+        barra.Avanzar(1, True)
+        Assert.Equal(1, parcial.Value)
+        Assert.Equal(0, total.Value)
+        barra.Avanzar(2, True)
+        Assert.Equal(0, parcial.Value)
+        Assert.Equal(2, total.Value)
+        Assert.Equal("40%", porcentaje.Text)
+        barra.AvanzarTotal(20)
+        Assert.Equal(10, total.Value)
+    End Sub
+End Class
+
+Public Class LabelMensajeTests
+    <Fact>
+    Public Sub CadaTipoMuestraSuIconoYColor()
+        Dim etiqueta As New LabelMensaje With {.ForeColor = Color.Red}
+        Assert.NotNull(etiqueta.Image)
+        etiqueta._ARK_FormaControl = LabelMensaje.Forma.SinImagen
+        etiqueta._ARK_TipoControl = LabelMensaje.Tipo.Boton
+        Assert.Null(etiqueta.Image)
+        Assert.Equal(Cursors.Hand, etiqueta.Cursor)
+        Assert.Equal(Color.Red, Field(etiqueta, "_color"))
+        etiqueta._ARK_FormaControl = LabelMensaje.Forma.informacion
+        etiqueta._ARK_TipoControl = LabelMensaje.Tipo.Mensaje
+        Assert.NotNull(etiqueta.Image)
+        Assert.Equal(Cursors.Default, etiqueta.Cursor)
+        Assert.Equal(InterfaceDialogos.Negro, Field(etiqueta, "_color"))
+    End Sub
+End Class
+
+Public Class PropertiesTests
+    <Fact>
+    Public Sub CargaFilasYElBotonDaSuFila()
+        Dim tabla As New Properties
+        tabla.AddColumn("nombre", "Nombre")
+        Dim col = tabla.AddColumn("accion", "Accion")
+        col.style = Properties.styleColumn.button
+        tabla.Columns(1) = col
+        tabla.AddRow("fila1")
+        Dim fila = tabla.AddRow("fila2")
+        For Each par In {New KeyValuePair(Of Integer, String)(0, "Muro"), New KeyValuePair(Of Integer, String)(1, "Ver")}
+            Dim celda = fila.subItems(par.Key)
+            celda.value = par.Value
+            fila.subItems(par.Key) = celda
+        Next
+        Assert.True(tabla.CargarPropiedades())
+        Assert.Equal("Muro", fila.subItems(0).ctl.Text)
+        Dim recibida As String = Nothing
+        AddHandler tabla.ClickButton, Sub(s, r) recibida = r.name
+        Click(fila.subItems(1).ctl)
+        Assert.Equal("fila2", recibida)
+        Assert.Equal("Ver", fila.subItems(1).ctl.Text)
+    End Sub
+End Class
+
+Public Class RalreroTests
+    <Fact>
+    Public Sub BotonYGrupoPintanConSusColores()
+        Dim boton As New RalreroButton With {.Size = New Size(80, 30), .PredefinedColor = RalreroButton.PredefinedColors.succes, .Text = ""}
+        Assert.Contains(Color.FromArgb(144, 206, 0).ToArgb(), Colores(Pintar(boton)))
+        Dim grupo As New RalreroGroupBox With {.Size = New Size(120, 80), .BackColorGroup = Color.FromArgb(10, 200, 30), .Text = "Grupo"}
+        Assert.Contains(Color.FromArgb(10, 200, 30).ToArgb(), Colores(Pintar(grupo)))
+    End Sub
+End Class

@@ -1,0 +1,75 @@
+Public Class BarraSuperiorTests
+    Private Function Abrir() As Form
+        Dim f As New Form With {.Name = "Prueba"}
+        Dim division As New SplitContainer With {.Name = "Division", .Dock = DockStyle.Fill}
+        division.Panel1.Controls.Add(New TextBox With {.Name = "Caja"})
+        f.Controls.Add(division)
+        f.Tag = New BarraSuperior(f, "PruebaVentana", BarraSuperior.tipoForm.Normal)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub GuardaConOkYRestauraAlAbrir()
+        Call New RegWin(True).Escribir_Valor("PruebaVentana\Parametros", "CAJA", "uno")
+        Dim f = Abrir()
+        Assert.Equal("uno", Find(Of TextBox)(f, "Caja").Text)
+        f.Show()
+        f.Bounds = New Rectangle(120, 90, 500, 400)
+        Find(Of SplitContainer)(f, "Division").SplitterDistance = 77
+        Find(Of TextBox)(f, "Caja").Text = "dos"
+        CType(f.Tag, BarraSuperior).CerrarVentana(BarraSuperior.BotonMarcado.Ok)
+        Assert.True(f.IsDisposed)
+
+        f = Abrir()
+        Assert.Equal("dos", Find(Of TextBox)(f, "Caja").Text)
+        Assert.Equal(New Rectangle(120, 90, 500, 400), f.Bounds)
+        Assert.Equal(77, Find(Of SplitContainer)(f, "Division").SplitterDistance)
+        Find(Of TextBox)(f, "Caja").Text = "tres"
+        CType(f.Tag, BarraSuperior).CerrarVentana(BarraSuperior.BotonMarcado.Salir)
+        Assert.Equal(BarraSuperior.BotonMarcado.Salir, CType(f.Tag, BarraSuperior).ElUltimoBotonMarcado)
+        Assert.Equal("dos", Find(Of TextBox)(Abrir(), "Caja").Text)
+    End Sub
+End Class
+
+Public Class MyFormTests
+    Private Function Ventana() As MyForm
+        Dim f As New MyForm With {.Size = New Size(400, 300)}
+        Dim barra = f.Controls.OfType(Of BarraSup)().Single()
+        barra.ShowBotonMax = True
+        barra.ShowBotonMin = True
+        barra.ShowBotonImprimir = True
+        f.Show()
+        Return f
+    End Function
+
+    Private Function Boton(ByVal f As MyForm, ByVal nombre As String) As Button
+        Return Field(f.Controls.OfType(Of BarraSup)().Single(), nombre)
+    End Function
+
+    <Fact>
+    Public Sub CierraYMaximiza()
+        Dim f = Ventana()
+        Dim barra = f.Controls.OfType(Of BarraSup)().Single()
+        ' Under Xvfb there is no window manager to report the state back, so the bar's own record is read.
+        Click(Boton(f, "_BotonMax"))
+        Assert.True(CBool(Field(barra, "maximized")))
+        Click(Boton(f, "_BotonMax"))
+        Assert.False(CBool(Field(barra, "maximized")))
+        Click(Boton(f, "_BotonCerrar"))
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub ImprimirAbrePrintScreenConLaImagenDelFormulario()
+        Dim f = Ventana()
+        Dim imagen As Image = Nothing
+        WhenShown(Of PrintScreen)(Sub(p)
+                                      imagen = CType(Field(p, "_PictureBox1"), PictureBox).Image
+                                      p.Close()
+                                  End Sub)
+        Click(Boton(f, "_BotonImprimir"))
+        Assert.Equal(f.Size, imagen.Size)
+        Assert.True(Boton(f, "_BotonImprimir").Visible)
+        f.Close()
+    End Sub
+End Class
