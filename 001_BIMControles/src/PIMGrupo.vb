@@ -22,6 +22,7 @@ Public Class PIMGrupo
     Public Enum typeCheck
         radioButton
         CheckBox
+        Aspa
     End Enum
 
     Private _tipocheck As typeCheck = typeCheck.radioButton

@@ -7,6 +7,8 @@ Public Class PIMLogotipo
     Public Enum Marca
         Quasario
         Dalvovia
+        PIM_grey
+        Ninguna
     End Enum
 
     Private _empresa As Marca = Marca.Quasario
