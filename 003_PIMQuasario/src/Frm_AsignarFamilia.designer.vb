@@ -47,7 +47,7 @@ Partial Class Frm_AsignarFamilia
         Me.Label1 = New System.Windows.Forms.Label()
         Me.PimLogoFabricantes1 = New BIMControles.PIMLogoFabricantes()
         Me.PimLogotipo1 = New BIMControles.PIMLogotipo()
-        Me.BtnAceptar = New BIMControles.PIMButtonInf()
+        Me.BtnAceptar = New BIMControles.PIMButton()
         Me.PimGrupo2.SuspendLayout()
         Me.PimGrupo1.SuspendLayout()
         CType(Me.PanelDatosMuro, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -89,7 +89,7 @@ Partial Class Frm_AsignarFamilia
         'BandaSuperior1
         '
         Me.BandaSuperior1._ARK_LogoAuto = True
-        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.quasario_logo
+        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.Quasario
         Me.BandaSuperior1.BackColor = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BorderColor = System.Drawing.SystemColors.WindowFrame
@@ -97,7 +97,7 @@ Partial Class Frm_AsignarFamilia
         Me.BandaSuperior1.ColorSubTitulo = System.Drawing.Color.FromArgb(CType(CType(188, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(196, Byte), Integer))
         Me.BandaSuperior1.ColorTitulo = System.Drawing.Color.White
         Me.BandaSuperior1.Curvature = 0
-        Me.BandaSuperior1.CurveMode = InterfaceControls.BandaSuperior.CornerCurveMode.CurveNone
+        Me.BandaSuperior1.CurveMode = InterfaceControls.BandaSuperior.CornerCurveMode.None
         Me.BandaSuperior1.Descripcion = "Asignar productos de Quasario en el Proyecto"
         Me.BandaSuperior1.Dock = System.Windows.Forms.DockStyle.Left
         Me.BandaSuperior1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -421,5 +421,5 @@ Partial Class Frm_AsignarFamilia
     Friend WithEvents PimLogoFabricantes1 As BIMControles.PIMLogoFabricantes
 
     Friend WithEvents PimGrupo2 As BIMControles.PIMGrupo
-    Friend WithEvents BtnAceptar As BIMControles.PIMButtonInf
+    Friend WithEvents BtnAceptar As BIMControles.PIMButton
 End Class

@@ -132,7 +132,7 @@ Partial Class Frm_Asistente
         'BandaSuperior1
         '
         Me.BandaSuperior1._ARK_LogoAuto = True
-        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.Ninguno
+        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.None
         Me.BandaSuperior1.BackColor = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BorderColor = System.Drawing.SystemColors.WindowFrame

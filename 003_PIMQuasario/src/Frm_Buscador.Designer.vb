@@ -73,7 +73,7 @@ Partial Class Frm_Buscador
         Me.PimCheckBox2 = New BIMControles.PIMCheckBox()
         Me.PimCheckBox1 = New BIMControles.PIMCheckBox()
         Me.PimLogoFabricantes1 = New BIMControles.PIMLogoFabricantes()
-        Me.BtnAceptar = New BIMControles.PIMButtonInf()
+        Me.BtnAceptar = New BIMControles.PIMButton()
         Me.PimGrupo3.SuspendLayout()
         Me.PanelAplicar.SuspendLayout()
         Me.Panel1.SuspendLayout()
@@ -126,7 +126,7 @@ Partial Class Frm_Buscador
         'BandaSuperior1
         '
         Me.BandaSuperior1._ARK_LogoAuto = True
-        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.LogoNormal
+        Me.BandaSuperior1._ARK_Logotipo = InterfaceControls.BandaSuperior.Logotipo.PIM
         Me.BandaSuperior1.BackColor = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(26, Byte), Integer), CType(CType(39, Byte), Integer), CType(CType(50, Byte), Integer))
         Me.BandaSuperior1.BorderColor = System.Drawing.SystemColors.WindowFrame
@@ -891,5 +891,5 @@ Partial Class Frm_Buscador
     Friend WithEvents CrearNuevoMuro As Label
     Friend WithEvents ToolTip1 As ToolTip
     Friend WithEvents PimLogoFabricantes1 As BIMControles.PIMLogoFabricantes
-    Friend WithEvents BtnAceptar As BIMControles.PIMButtonInf
+    Friend WithEvents BtnAceptar As BIMControles.PIMButton
 End Class
