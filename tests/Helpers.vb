@@ -36,11 +36,11 @@ Public Module Helpers
     End Sub
 
     ''' <summary>Runs the action on the first open form of type T, once it shows (a modal one too).</summary>
-    Public Sub WhenShown(Of T As Form)(ByVal accion As Action(Of T), Optional ByVal cuantas As Integer = 1)
+    Public Sub WhenShown(Of T As Form)(ByVal accion As Action(Of T), Optional ByVal cuantas As Integer = 1, Optional ByVal nombre As String = Nothing)
         Dim reloj As New Timer With {.Interval = 100}
         Dim hechas As Integer = 0
         AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible)
+                                   Dim f = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible AndAlso (nombre Is Nothing OrElse x.Name = nombre))
                                    If f Is Nothing Then Return
                                    hechas += 1
                                    If hechas >= cuantas Then reloj.Stop()

@@ -180,9 +180,9 @@ Public Class Familias
 
 
     ''' <summary>
-    ''' Uses one id from the current selection if there is one, otherwise asks for a pick. Escape
-    ''' throws out of PickObject, which is caught, so the result is Nothing. It is also Nothing when
-    ''' the element is not a wall.
+    ''' Uses one id from the current selection if there is one, and clears the selection so the next call
+    ''' asks with a pick. Escape throws out of PickObject, which is caught, so the result is Nothing. It is also
+    ''' Nothing when the element is not a wall.
     ''' </summary>
     Public Shared Function UserSelectOneWall(doc As Document) As Wall
 
@@ -200,6 +200,7 @@ Public Class Familias
                     idElement = eId
                     Exit For
                 Next
+                ApplicationRevit.commandData.Application.ActiveUIDocument.Selection.SetElementIds(New List(Of ElementId))
             End If
 
             If idElement IsNot Nothing Then
