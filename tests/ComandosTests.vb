@@ -1,6 +1,11 @@
 Public Class BuscadorTests
     Private Sub Preparar(ByVal f As Form, ByVal familia As String, ByVal solucion As String)
-        Pump(1500)
+        ' The form loads its list from a timer after it shows.
+        Dim limite = DateTime.Now.AddSeconds(20)
+        Do While CBool(Field(f, "loading")) AndAlso DateTime.Now < limite
+            Pump(100)
+        Loop
+        Pump(300)
         CType(Field(f, "_FamiliaUsuario"), PIMFamilies).setFamilia(familia)
         If solucion IsNot Nothing Then CType(Field(f, "_ListadoMuros"), PIMListaMuros).SetMuro(solucion)
     End Sub
