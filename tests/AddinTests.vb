@@ -37,7 +37,7 @@ Public Class ArranqueTests
         Dim nombres = host.Controls.Find("Botones", False).Single().Controls.Cast(Of Control)().Select(Function(c) c.Name).ToArray()
         Assert.Equal({"Buscador", "Asistente", "ExplorarModelo", "Acerca"}, nombres)
         Assert.Equal(4, Familias.PIMSolutions.Count)
-        Assert.Equal(4, CType(host.Controls.Find("Muros", False).Single(), ListBox).Items.Count)
+        Assert.Equal(5, CType(host.Controls.Find("Muros", False).Single(), ListBox).Items.Count)
         host.Close()
         File.WriteAllText(marca, "")
         Try

@@ -27,9 +27,9 @@ Public Class BuscadorTests
                                        Click(Field(Field(f, "_BtnAceptar"), "_titulo"))
                                    End Sub)
         Pulsar(host, "Buscador")
-        Assert.Equal({"101=QUASARIO Q-70", "102=QUASARIO Q-70", "103=Pladur 70", "104=Pladur 70"}, TiposDeMuros(Doc(host)))
-        Assert.Equal(String.Format("{0:0.00}", (42 - 24) * 30.0) & " €", beneficio)
-        Assert.Contains("[2] muros", mensajes(0))
+        Assert.Equal({"101=QUASARIO Q-70", "102=QUASARIO Q-70", "103=Pladur 70", "104=Pladur 70", "105=QUASARIO Q-70"}, TiposDeMuros(Doc(host)))
+        Assert.Equal(String.Format("{0:0.00}", (42 - 24) * 35.0) & " €", beneficio)
+        Assert.Contains("[3] muros", mensajes(0))
         Assert.Contains("no hay muros", mensajes(1))
         host.Close()
     End Sub
@@ -76,7 +76,7 @@ Public Class BuscadorTests
                            End Sub, 2, "PickObject")
         Pulsar(host, "Buscador")
         Assert.Equal(2, picks)
-        Assert.Equal({"101=Ladrillo 11", "102=Ladrillo 11", "103=QUASARIO Q-90", "104=QUASARIO Q-90"}, TiposDeMuros(Doc(host)))
+        Assert.Equal({"101=Ladrillo 11", "102=Ladrillo 11", "103=QUASARIO Q-90", "104=QUASARIO Q-90", "105=Ladrillo 11"}, TiposDeMuros(Doc(host)))
         host.Close()
     End Sub
 
@@ -95,44 +95,63 @@ Public Class BuscadorTests
 End Class
 
 Public Class ExplorarModeloTests
+    Private Function Recinto(ByVal f As Form, ByVal lado As String) As PIMRecintos
+        Return CType(Field(f, "_Recinto" & lado), PIMRecintos)
+    End Function
+
+    Private Sub Seleccionar(ByVal host As RevitHost.HostWindow, ByVal id As Integer)
+        host.UIApp.ActiveUIDocument.Selection.SetElementIds({New ElementId(id)})
+        host.UIApp.RaiseIdling()
+    End Sub
+
     <Fact>
-    Public Sub AbreAsignarFamiliaParaElMuroEntreRecintos()
+    Public Sub AbreAsignarFamiliaParaElMuroQueSeSenala()
         Dim host = Arrancar()
         Assert.Equal(Result.Succeeded, Pulsar(host, "ExplorarModelo"))
-        Dim recintos As String() = Nothing
-        Dim grupo As String = Nothing
         Dim errores As New List(Of String)
-        WhenShown(Of Frm_MessageError)(Sub(m)
-                                           errores.Add(CType(Field(m, "_MyMensaje"), Label).Text)
-                                           m.Close()
-                                       End Sub, 2)
+        Dim abierta As Boolean
+        Dim datos As String() = Nothing
         WhenShown(Of Frm_AsignarFamilia)(Sub(f)
-                                             Pump(300)
-                                             Dim a = CType(Field(f, "_RecintoA"), PIMRecintos)
-                                             Dim b = CType(Field(f, "_RecintoB"), PIMRecintos)
-                                             recintos = {a.nameAuto, b.nameAuto}
+                                             Pump(200)
+                                             WhenShown(Of Frm_MessageError)(Sub(m)
+                                                                                errores.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                                                                m.Close()
+                                                                            End Sub)
                                              Click(Field(Field(f, "_BtnAceptar"), "_titulo"))
-                                             a.setCurrent("Vivienda")
-                                             b.setCurrent("Zona común")
-                                             grupo = CType(Field(f, "_TipoTitulo"), Label).Text
+                                             abierta = f.Visible
+                                             Recinto(f, "A").setCurrent("Vivienda")
+                                             Recinto(f, "B").setCurrent("Zona común")
+                                             datos = {Recinto(f, "A").nameAuto, Recinto(f, "B").nameAuto, CType(Field(f, "_TipoTitulo"), Label).Text,
+                                                      CType(Field(f, "_Composicion"), Label).Text, CType(Field(f, "_Descripcion"), Label).Text,
+                                                      CStr(CType(Field(f, "_BtnFicha"), Control).Tag), CStr(CType(Field(f, "_BtnPropiedades"), Control).Tag)}
                                              Click(Field(Field(f, "_BtnAceptar"), "_titulo"))
                                          End Sub)
-        host.UIApp.ActiveUIDocument.Selection.SetElementIds({New ElementId(101)})
-        host.UIApp.RaiseIdling()
-        Assert.Equal({"Cocina", "Salon"}, recintos)
-        Assert.Equal("2B", grupo)
+        Seleccionar(host, 101)
+        Assert.Equal({"No existe una solución QUASARIO ideal."}, errores)
+        Assert.True(abierta)
+        Assert.Equal({"Cocina", "Salon", "2B", "Q-140", "Pared Quasario 140 con bandas elásticas",
+                      "http://www.ladrillos.example/fichas/q140.pdf", "http://www.ladrillos.example/propiedades/q140"}, datos)
         Assert.Equal("QUASARIO Q-140", Doc(host).GetElement(New ElementId(101)).Name)
 
         Dim elegidos As String() = Nothing
         WhenShown(Of Frm_AsignarFamilia)(Sub(f)
-                                             Pump(300)
-                                             elegidos = {CType(Field(f, "_RecintoA"), PIMRecintos).current, CType(Field(f, "_RecintoB"), PIMRecintos).current}
+                                             Pump(200)
+                                             elegidos = {Recinto(f, "A").current, Recinto(f, "B").current, CType(Field(f, "_Composicion"), Label).Text}
                                              f.Close()
                                          End Sub)
-        host.UIApp.ActiveUIDocument.Selection.SetElementIds({New ElementId(102)})
-        Familias.GetRoomsFromWall(Doc(host), Doc(host).GetElement(New ElementId(102)))
-        host.UIApp.RaiseIdling()
-        Assert.Equal(1, errores.Count)
+        Seleccionar(host, 105)
+        Assert.Equal({"Vivienda", "Zona común", "Q-140"}, elegidos)
+
+        WhenShown(Of Frm_AsignarFamilia)(Sub(f)
+                                             Pump(200)
+                                             f.Close()
+                                         End Sub)
+        WhenShown(Of Frm_MessageError)(Sub(m)
+                                           errores.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                           m.Close()
+                                       End Sub)
+        Seleccionar(host, 104)
+        Assert.Equal(2, errores.Count)
 
         Pulsar(host, "ExplorarModelo")
         Dim abiertos = 0
@@ -140,10 +159,37 @@ Public Class ExplorarModeloTests
                                              abiertos += 1
                                              f.Close()
                                          End Sub)
-        host.UIApp.ActiveUIDocument.Selection.SetElementIds({New ElementId(103)})
-        host.UIApp.RaiseIdling()
+        Seleccionar(host, 103)
         Pump(300)
         Assert.Equal(0, abiertos)
         host.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LaTablaDeRecintosSaltaLaCabeceraYGanaLaUltimaFila()
+        Dim archivo = Path.Combine(Carpeta, "datas", "QuasarioByRooms.csv")
+        Dim original = File.ReadAllBytes(archivo)
+        Try
+            File.WriteAllLines(archivo, {"x;Q-70;SI;Vivienda;Vivienda", "1;Q-90;SI;Vivienda;Zona común", "2;Q-115;NO;Vivienda;Zona común", "3;Q-70;NO;Vivienda;Zona común"}, Text.Encoding.GetEncoding(1252))
+            Directories.PathAddinRevit = Carpeta
+            Dim f As New Frm_AsignarFamilia
+            f.Show()
+            Pump(200)
+            Dim encontrada = Function(a As String, b As String) As String
+                                 Recinto(f, "A").setCurrent(a)
+                                 Recinto(f, "B").setCurrent(b)
+                                 Return CStr(Field(f, "wallFind"))
+                             End Function
+            Dim mismoUso = CType(Field(f, "_MismoUso"), CheckBox)
+            mismoUso.Checked = False
+            Assert.Equal("Q-70", encontrada("Vivienda", "Zona común"))
+            Assert.Null(encontrada("Zona común", "Vivienda"))
+            mismoUso.Checked = True
+            Assert.Equal("Q-90", encontrada("Vivienda", "Zona común"))
+            Assert.Null(encontrada("Vivienda", "Vivienda"))
+            f.Close()
+        Finally
+            File.WriteAllBytes(archivo, original)
+        End Try
     End Sub
 End Class
