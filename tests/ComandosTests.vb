@@ -167,11 +167,13 @@ Public Class ExplorarModeloTests
 
     <Fact>
     Public Sub LaTablaDeRecintosSaltaLaCabeceraYGanaLaUltimaFila()
-        Dim archivo = Path.Combine(Carpeta, "datas", "QuasarioByRooms.csv")
-        Dim original = File.ReadAllBytes(archivo)
+        Dim otra = Path.Combine(Path.GetTempPath(), "pim-recintos")
+        Directory.CreateDirectory(Path.Combine(otra, "datas"))
+        File.WriteAllLines(Path.Combine(otra, "datas", "QuasarioByRooms.csv"), {"x;Q-70;SI;Vivienda;Vivienda", "1;Q-90;SI;Vivienda;Zona común", "2;Q-115;NO;Vivienda;Zona común", "3;Q-70;NO;Vivienda;Zona común"}, Text.Encoding.GetEncoding(1252))
+        Directories.PathAddinRevit = Carpeta
+        Familias.ReadSolutionsForPIM("Tabiques", "datas\SolucionesQuasario.csv")
+        Directories.PathAddinRevit = otra
         Try
-            File.WriteAllLines(archivo, {"x;Q-70;SI;Vivienda;Vivienda", "1;Q-90;SI;Vivienda;Zona común", "2;Q-115;NO;Vivienda;Zona común", "3;Q-70;NO;Vivienda;Zona común"}, Text.Encoding.GetEncoding(1252))
-            Directories.PathAddinRevit = Carpeta
             Dim f As New Frm_AsignarFamilia
             f.Show()
             Pump(200)
@@ -189,7 +191,65 @@ Public Class ExplorarModeloTests
             Assert.Null(encontrada("Vivienda", "Vivienda"))
             f.Close()
         Finally
-            File.WriteAllBytes(archivo, original)
+            Directories.PathAddinRevit = Carpeta
         End Try
+    End Sub
+End Class
+
+Public Class AsistenteTests
+    Private Sub Paso(ByVal f As Form, ByVal familia As String, ByVal solucion As String, ByVal cumple As Boolean)
+        CType(Field(f, "_FamiliaUsuario"), PIMFamilies).setFamilia(familia)
+        CType(Field(f, "_ListadoMuros"), PIMListaMuros).SetMuro(solucion)
+        Assert.Equal(cumple, CType(Field(f, "_PanelCTE"), SplitContainer).Panel1Collapsed)
+    End Sub
+
+    <Fact>
+    Public Sub TresPasosResumenMemoriaYCambioDelModelo()
+        Dim host = Arrancar()
+        Dim memoria = Path.Combine(Path.GetTempPath(), "memoria-cte.rtf")
+        File.Delete(memoria)
+        Dim resumen As String() = Nothing
+        Dim mensajes As New List(Of String)
+        WhenShown(Of Frm_Asistente)(Sub(f)
+                                        Dim limite = DateTime.Now.AddSeconds(20)
+                                        Do While CBool(Field(f, "loading")) AndAlso DateTime.Now < limite
+                                            Pump(100)
+                                        Loop
+                                        Paso(f, "Pladur 70", "Q-70", True)
+                                        Click(Field(f, "_Siguiente"))
+                                        Paso(f, "Ladrillo 11", "Q-115", True)
+                                        Click(Field(f, "_Siguiente"))
+                                        Paso(f, "Pladur 70", "Q-90", False)
+                                        Paso(f, "Pladur 70", "Q-140", True)
+                                        Click(Field(f, "_Siguiente"))
+                                        resumen = {"Fam_Tabiqueria", "Mur_Tabiqueria", "Mur_Separacion", "Mur_ZonaComun", "Ahorro_total", "Super_Total", "Cant_Total"}.Select(Function(n) CType(Field(f, "_" & n), Label).Text).ToArray()
+                                        Responder(memoria, "Save")
+                                        WhenShown(Of Frm_MessageBox)(Sub(m)
+                                                                         mensajes.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                                                         m.Close()
+                                                                     End Sub)
+                                        ' Opening the report needs a desktop's file opener; without one the add-in reports the error.
+                                        WhenShown(Of Frm_MessageError)(Sub(m) m.Close())
+                                        Click(Field(Field(f, "_BtnMemoriaCTE"), "_titulo"))
+                                        Pump(300)
+                                        WhenShown(Of Frm_MessageBox)(Sub(m)
+                                                                         mensajes.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                                                         m.Close()
+                                                                     End Sub, 1, "Frm_MessageBox")
+                                        Click(Field(f, "_Siguiente"))
+                                    End Sub)
+        Pulsar(host, "Asistente")
+        Assert.Equal({"Pladur 70", "Q-70", "Q-115", "Q-140", String.Format("{0:0.00}", 6 * 13.0 + 6 * 35.0) & " €",
+                      String.Format("{0:0.00}", 2 * 57.4 / 100 + 1 * 21.3 / 100) & " m²", "7"}, resumen)
+        Dim texto = File.ReadAllText(memoria)
+        Assert.DoesNotMatch("%[A-Q]", texto)
+        Assert.Contains("Grupo 1A, masa 70", texto)
+        Assert.Contains("Grupo 2B, masa 219", texto)
+        Assert.Contains("D\'b2nT,A = 48 dBA", texto)
+        Assert.Contains("creada correctamente", mensajes(0))
+        Assert.Contains("han sido cambiadas", mensajes(1))
+        Assert.Equal({"101=QUASARIO Q-115", "102=QUASARIO Q-115", "103=QUASARIO Q-70", "104=QUASARIO Q-70", "105=QUASARIO Q-115"}, TiposDeMuros(Doc(host)))
+        Assert.Empty(Application.OpenForms.OfType(Of Frm_Asistente)())
+        host.Close()
     End Sub
 End Class

@@ -40,7 +40,7 @@ Public Module Helpers
         Dim reloj As New Timer With {.Interval = 100}
         Dim hechas As Integer = 0
         AddHandler reloj.Tick, Sub()
-                                   Dim f = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible AndAlso (nombre Is Nothing OrElse x.Name = nombre))
+                                   Dim f = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible AndAlso (nombre Is Nothing OrElse x.Name = nombre OrElse x.GetType().Name = nombre))
                                    If f Is Nothing Then Return
                                    hechas += 1
                                    If hechas >= cuantas Then reloj.Stop()
@@ -48,6 +48,14 @@ Public Module Helpers
                                    accion(f)
                                End Sub
         reloj.Start()
+    End Sub
+
+    ''' <summary>Answers the next file dialog with the path and its accept button (Save or Open).</summary>
+    Public Sub Responder(ByVal ruta As String, ByVal boton As String)
+        WhenShown(Of Form)(Sub(f)
+                               f.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = ruta
+                               Click(f.Controls.OfType(Of Button)().First(Function(b) b.Text = boton))
+                           End Sub, 1, "DialogForm")
     End Sub
 
     Public Function Field(ByVal obj As Object, ByVal nombre As String) As Object
