@@ -90,6 +90,8 @@ Public Class BuscadorTests
         Pulsar(host, "Buscador")
         Dim d = Doc(host)
         Assert.Equal("QUASARIO Q-115", d.GetElement(d.GetDefaultElementTypeId(ElementTypeGroup.WallType)).Name)
+        Pump(300)
+        Assert.Contains("WA", host.Controls.Find("Teclas", False).Single().Text)
         host.Close()
     End Sub
 End Class

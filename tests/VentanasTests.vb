@@ -47,14 +47,18 @@ Public Class MyFormTests
     End Function
 
     <Fact>
-    Public Sub CierraYMaximiza()
+    Public Sub CierraMinimizaYMaximiza()
         Dim f = Ventana()
-        Dim barra = f.Controls.OfType(Of BarraSup)().Single()
-        ' Under Xvfb there is no window manager to report the state back, so the bar's own record is read.
         Click(Boton(f, "_BotonMax"))
-        Assert.True(CBool(Field(barra, "maximized")))
+        Pump(300)
+        Assert.Equal(FormWindowState.Maximized, f.WindowState)
         Click(Boton(f, "_BotonMax"))
-        Assert.False(CBool(Field(barra, "maximized")))
+        Pump(300)
+        Assert.Equal(FormWindowState.Normal, f.WindowState)
+        Click(Boton(f, "_BotonMin"))
+        Pump(300)
+        Assert.Equal(FormWindowState.Minimized, f.WindowState)
+        f.WindowState = FormWindowState.Normal
         Click(Boton(f, "_BotonCerrar"))
         Assert.True(f.IsDisposed)
     End Sub
@@ -63,12 +67,23 @@ Public Class MyFormTests
     Public Sub ImprimirAbrePrintScreenConLaImagenDelFormulario()
         Dim f = Ventana()
         Dim imagen As Image = Nothing
+        Dim copia = Path.Combine(Path.GetTempPath(), "pantalla-guardada.png")
+        File.Delete(copia)
+        Dim aviso As String = Nothing
         WhenShown(Of PrintScreen)(Sub(p)
                                       imagen = CType(Field(p, "_PictureBox1"), PictureBox).Image
+                                      Responder(copia, "Open")
+                                      WhenShown(Of Form)(Sub(m)
+                                                             aviso = m.Text
+                                                             m.Close()
+                                                         End Sub, 1, "MessageBoxForm")
+                                      Click(Field(p, "_guardar"))
                                       p.Close()
                                   End Sub)
         Click(Boton(f, "_BotonImprimir"))
         Assert.Equal(f.Size, imagen.Size)
+        Assert.Equal("Imprimir formulario", aviso)
+        Assert.Equal(f.Size, Image.FromFile(copia).Size)
         Assert.True(Boton(f, "_BotonImprimir").Visible)
         f.Close()
     End Sub
