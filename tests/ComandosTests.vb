@@ -10,14 +10,68 @@ Public Class BuscadorTests
         If solucion IsNot Nothing Then CType(Field(f, "_ListadoMuros"), PIMListaMuros).SetMuro(solucion)
     End Sub
 
+    Private Function Mostrados(ByVal f As Form) As String()
+        Return CType(Field(Field(f, "_ListadoMuros"), "_Listado"), Control).Controls.OfType(Of PIMMuro)().Where(Function(m) m.Visible).Select(Function(m) m.Solution.familia).ToArray()
+    End Function
+
+    Private Sub Filtrar(ByVal f As Form, ByVal filtro As String, ByVal valor As Integer)
+        CType(Field(f, "_slider" & filtro), TrackBar).Value = valor
+        CType(Field(f, "_Filtro" & filtro), CheckBox).Checked = True
+    End Sub
+
+    <Fact>
+    Public Sub FiltraPorUsoRuidoEspesorYPrecioYLosGuardaConAceptar()
+        Dim host = Arrancar()
+        Dim vistos As New List(Of String())
+        WhenShown(Of Frm_Buscador)(Sub(f)
+                                       Preparar(f, "Ladrillo 11", Nothing)
+                                       vistos.Add(Mostrados(f))
+                                       CType(Field(f, "_FiltroUso"), CheckBox).Checked = True
+                                       vistos.Add(Mostrados(f))
+                                       WhenShown(Of Frm_ListadoUsos)(Sub(u)
+                                                                         CType(u.Controls.Find("PanelUsos", True).Single(), Control).Controls.OfType(Of PIMRadioButton)().Single(Function(r) r.Text = "Pared separadora viviendas").Checked = True
+                                                                     End Sub)
+                                       Click(Field(f, "_DownUsos"))
+                                       vistos.Add(Mostrados(f))
+                                       Filtrar(f, "Ruido", 55)
+                                       vistos.Add(Mostrados(f))
+                                       Filtrar(f, "Espesor", 120)
+                                       vistos.Add(Mostrados(f))
+                                       Filtrar(f, "Espesor", 140)
+                                       Filtrar(f, "Precio", 42)
+                                       vistos.Add(Mostrados(f))
+                                       Click(Field(Field(f, "_BtnAceptar"), "_titulo"))
+                                   End Sub)
+        Pulsar(host, "Buscador")
+        Assert.Equal({"Q-70", "Q-90", "Q-115", "Q-140"}, vistos(0))
+        Assert.Equal({"Q-70", "Q-90"}, vistos(1))
+        Assert.Equal({"Q-115", "Q-140"}, vistos(2))
+        Assert.Equal({"Q-140"}, vistos(3))
+        Assert.Empty(vistos(4))
+        Assert.Equal({"Q-140"}, vistos(5))
+
+        Dim guardado As Object() = Nothing
+        WhenShown(Of Frm_Buscador)(Sub(f)
+                                       Preparar(f, "Ladrillo 11", Nothing)
+                                       guardado = {CType(Field(f, "_ValorUso"), Label).Text, CType(Field(f, "_FiltroRuido"), CheckBox).Checked,
+                                                   CType(Field(f, "_sliderPrecio"), TrackBar).Value, String.Join(",", Mostrados(f))}
+                                       f.Close()
+                                   End Sub)
+        Pulsar(host, "Buscador")
+        Assert.Equal(New Object() {"Pared separadora viviendas", True, 42, "Q-140"}, guardado)
+        host.Close()
+    End Sub
+
     <Fact>
     Public Sub SustituyeAutomaticamenteLaFamiliaDelModelo()
         Dim host = Arrancar()
         Dim mensajes As New List(Of String)
         Dim beneficio As String = Nothing
+        Dim informacion As String = Nothing
         WhenShown(Of Frm_Buscador)(Sub(f)
                                        Preparar(f, "Ladrillo 11", "Q-70")
                                        beneficio = CType(Field(Field(f, "_Beneficios"), "_ahorroTotal"), Label).Text
+                                       informacion = CType(Field(Field(f, "_FamiliaUsuario"), "_Informacion"), Label).Text
                                        WhenShown(Of Frm_MessageBox)(Sub(m)
                                                                         mensajes.Add(CType(Field(m, "_MyMensaje"), Label).Text)
                                                                         m.Close()
@@ -29,6 +83,7 @@ Public Class BuscadorTests
         Pulsar(host, "Buscador")
         Assert.Equal({"101=QUASARIO Q-70", "102=QUASARIO Q-70", "103=Pladur 70", "104=Pladur 70", "105=QUASARIO Q-70"}, TiposDeMuros(Doc(host)))
         Assert.Equal(String.Format("{0:0.00}", (42 - 24) * 35.0) & " €", beneficio)
+        Assert.Equal(String.Format("3 muros localizados    |    Área total: {0:0.00} m²    |    Longitud Total: {1:0.00} ml.", 35.0, 57.4), informacion)
         Assert.Contains("[3] muros", mensajes(0))
         Assert.Contains("no hay muros", mensajes(1))
         host.Close()
