@@ -34,6 +34,12 @@ Public Class HostWindow
         KeyPreview = True
         Controls.AddRange({_muros, _botones, _tipo, _teclas})
         Dim carpeta = Path.GetDirectoryName(Path.GetFullPath(manifiesto))
+        ' As Revit does, an add-in's own dependencies are found in its folder.
+        AddHandler AppDomain.CurrentDomain.AssemblyResolve,
+            Function(s, e)
+                Dim ruta = Path.Combine(carpeta, New AssemblyName(e.Name).Name & ".dll")
+                Return If(File.Exists(ruta), Assembly.LoadFrom(ruta), Nothing)
+            End Function
         For Each addin In XDocument.Load(manifiesto).Descendants("AddIn").Where(Function(a) CStr(a.Attribute("Type")) = "Application")
             Dim ensamblado = Assembly.LoadFrom(Path.Combine(carpeta, addin.Element("Assembly").Value.Trim()))
             Dim app = CType(Activator.CreateInstance(ensamblado.GetType(addin.Element("FullClassName").Value.Trim(), True)), IExternalApplication)
