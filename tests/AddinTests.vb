@@ -22,10 +22,6 @@ Public Module Revit
     Public Function TiposDeMuros(ByVal d As Document) As String()
         Return New FilteredElementCollector(d).OfClass(GetType(Wall)).ToElements().Select(Function(m) m.Id.ToString() & "=" & m.Name).ToArray()
     End Function
-
-    Public Function Controlar(Of T As Control)(ByVal f As Control, ByVal nombre As String) As T
-        Return Find(Of T)(f, nombre)
-    End Function
 End Module
 
 Public Class ArranqueTests

@@ -44,7 +44,6 @@ Public Module Helpers
                                    If f Is Nothing Then Return
                                    hechas += 1
                                    If hechas >= cuantas Then reloj.Stop()
-                                   reloj.Enabled = hechas < cuantas
                                    accion(f)
                                End Sub
         reloj.Start()

@@ -65,26 +65,17 @@ Namespace Autodesk.Revit.UI
         End Sub
     End Class
 
-    Public Class RibbonItem
-        Public ReadOnly Property Data As PushButtonData
-        Public Sub New(data As PushButtonData)
-            Me.Data = data
-        End Sub
-    End Class
-
     Public Class RibbonPanel
         Public ReadOnly Property Buttons As New List(Of PushButtonData)
-        Public Function AddItem(data As PushButtonData) As RibbonItem
+        Public Sub AddItem(data As PushButtonData)
             Buttons.Add(data)
-            Return New RibbonItem(data)
-        End Function
+        End Sub
     End Class
 
     Public Class UIControlledApplication
         Public ReadOnly Property Panels As New List(Of RibbonPanel)
-        Public ReadOnly Property Tabs As New List(Of String)
+        ''' <summary>The host shows every panel's buttons in one row, so a tab keeps nothing.</summary>
         Public Sub CreateRibbonTab(name As String)
-            Tabs.Add(name)
         End Sub
         Public Function CreateRibbonPanel(tab As String, name As String) As RibbonPanel
             Dim panel As New RibbonPanel
