@@ -29,7 +29,7 @@ Public Class BuscadorTests
                                        CType(Field(f, "_FiltroUso"), CheckBox).Checked = True
                                        vistos.Add(Mostrados(f))
                                        WhenShown(Of Frm_ListadoUsos)(Sub(u)
-                                                                         CType(u.Controls.Find("PanelUsos", True).Single(), Control).Controls.OfType(Of PIMRadioButton)().Single(Function(r) r.Text = "Pared separadora viviendas").Checked = True
+                                                                         CType(u.Controls.Find("PanelUsos", True).Single(), Control).Controls.OfType(Of PIMRadioButton)().Single(Function(r) r.Text = "Común - Protegido").Checked = True
                                                                      End Sub)
                                        Click(Field(f, "_DownUsos"))
                                        vistos.Add(Mostrados(f))
@@ -40,15 +40,23 @@ Public Class BuscadorTests
                                        Filtrar(f, "Espesor", 140)
                                        Filtrar(f, "Precio", 42)
                                        vistos.Add(Mostrados(f))
+                                       ' Kept at their middles, the sliders filter nothing as they come back.
+                                       Filtrar(f, "Precio", 33)
+                                       CType(Field(f, "_sliderRuido"), TrackBar).Value = 48
+                                       CType(Field(f, "_sliderEspesor"), TrackBar).Value = 105
+                                       CType(Field(f, "_FiltroRuido"), CheckBox).Checked = False
+                                       CType(Field(f, "_FiltroEspesor"), CheckBox).Checked = False
+                                       vistos.Add(Mostrados(f))
                                        Click(Field(Field(f, "_BtnAceptar"), "_titulo"))
                                    End Sub)
         Pulsar(host, "Buscador")
         Assert.Equal({"Q-70", "Q-90", "Q-115", "Q-140"}, vistos(0))
         Assert.Equal({"Q-70", "Q-90"}, vistos(1))
-        Assert.Equal({"Q-115", "Q-140"}, vistos(2))
+        Assert.Equal({"Q-90", "Q-140"}, vistos(2))
         Assert.Equal({"Q-140"}, vistos(3))
         Assert.Empty(vistos(4))
         Assert.Equal({"Q-140"}, vistos(5))
+        Assert.Equal({"Q-90"}, vistos(6))
 
         Dim guardado As Object() = Nothing
         WhenShown(Of Frm_Buscador)(Sub(f)
@@ -58,7 +66,7 @@ Public Class BuscadorTests
                                        f.Close()
                                    End Sub)
         Pulsar(host, "Buscador")
-        Assert.Equal(New Object() {"Pared separadora viviendas", True, 42, "Q-140"}, guardado)
+        Assert.Equal(New Object() {"Común - Protegido", False, 33, "Q-90"}, guardado)
         host.Close()
     End Sub
 
@@ -138,15 +146,17 @@ Public Class BuscadorTests
     <Fact>
     Public Sub CreaElMuroNuevo()
         Dim host = Arrancar()
-        WhenShown(Of Frm_Buscador)(Sub(f)
-                                       Preparar(f, "Pladur 70", "Q-115")
-                                       Click(Field(f, "_CrearNuevoMuro"))
-                                   End Sub)
-        Pulsar(host, "Buscador")
         Dim d = Doc(host)
-        Assert.Equal("QUASARIO Q-115", d.GetElement(d.GetDefaultElementTypeId(ElementTypeGroup.WallType)).Name)
+        For Each solucion In {"Q-115", "Q-90"}
+            WhenShown(Of Frm_Buscador)(Sub(f)
+                                           Preparar(f, "Pladur 70", solucion)
+                                           Click(Field(f, "_CrearNuevoMuro"))
+                                       End Sub)
+            Pulsar(host, "Buscador")
+            Assert.Equal("QUASARIO " & solucion, d.GetElement(d.GetDefaultElementTypeId(ElementTypeGroup.WallType)).Name)
+        Next
         Pump(300)
-        Assert.Contains("WA", host.Controls.Find("Teclas", False).Single().Text)
+        Assert.Equal("Teclas: WAWA", host.Controls.Find("Teclas", False).Single().Text)
         host.Close()
     End Sub
 End Class

@@ -349,14 +349,13 @@ Public Class Frm_Buscador
                 Familias.ReadUsosForPIM("Tabiques", "datas\UseQuasarioFilters.csv")
             End If
 
-            ' Cleared only after the ranges and values are set. From here on, the restored
-            ' settings below fire the change events that filter the list.
+            ' Cleared only after the ranges and values are set, so that the list can be filtered.
             loading = False
             Await Me.ListadoMuros.SetMuros(Familias.PIMSolutions)
-            Me.FiltroMuros()
-            ' Runs after the list is filled, so the restored check boxes and slider values filter
-            ' the real solutions.
+            ' Runs after the list is filled; the list is filtered once all the kept check boxes,
+            ' use and slider values are back.
             Me.GestionValores(False)
+            Me.FiltroMuros()
         Catch ex As Exception
             msgError.showError(Nothing, ex.Message)
         End Try
