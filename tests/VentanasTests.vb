@@ -3,6 +3,7 @@ Public Class BarraSuperiorTests
         Dim f As New Form With {.Name = "Prueba"}
         Dim division As New SplitContainer With {.Name = "Division", .Dock = DockStyle.Fill}
         division.Panel1.Controls.Add(New TextBox With {.Name = "Caja"})
+        division.Panel2.Controls.Add(New CasillaTexto With {.Name = "Ancho", ._ARK_TipoDato = CasillaTexto.TipoDato.Real})
         f.Controls.Add(division)
         f.Tag = New BarraSuperior(f, "PruebaVentana", BarraSuperior.tipoForm.Normal)
         Return f
@@ -11,17 +12,24 @@ Public Class BarraSuperiorTests
     <Fact>
     Public Sub GuardaConOkYRestauraAlAbrir()
         Call New RegWin(True).Escribir_Valor("PruebaVentana\Parametros", "CAJA", "uno")
+        Call New RegWin(True).Escribir_Valor("PruebaVentana\Parametros", "ANCHO", "1")
         Dim f = Abrir()
         Assert.Equal("uno", Find(Of TextBox)(f, "Caja").Text)
+        Assert.Equal("1.00", Find(Of CasillaTexto)(f, "Ancho").Text)
+        Dim barra = CType(f.Tag, BarraSuperior)
+        barra.RecojoParametrosControles()
+        Assert.Equal("1", barra.GetParametro("ANCHO"))
         f.Show()
         f.Bounds = New Rectangle(120, 90, 500, 400)
         Find(Of SplitContainer)(f, "Division").SplitterDistance = 77
         Find(Of TextBox)(f, "Caja").Text = "dos"
+        Find(Of CasillaTexto)(f, "Ancho").Text = "2.5"
         CType(f.Tag, BarraSuperior).CerrarVentana(BarraSuperior.BotonMarcado.Ok)
         Assert.True(f.IsDisposed)
 
         f = Abrir()
         Assert.Equal("dos", Find(Of TextBox)(f, "Caja").Text)
+        Assert.Equal("2.50", Find(Of CasillaTexto)(f, "Ancho").Text)
         Assert.Equal(New Rectangle(120, 90, 500, 400), f.Bounds)
         Assert.Equal(77, Find(Of SplitContainer)(f, "Division").SplitterDistance)
         Find(Of TextBox)(f, "Caja").Text = "tres"

@@ -274,7 +274,7 @@ Public Class BarraSuperior
         Dim ValorDef As String = dato.ValorActual
         Dim Devuelvo As String = Nothing
         Dim varfuentes As Boolean = False
-        ' The full type name includes the namespace, which the INTERFACECONTROLES test below
+        ' The full type name includes the namespace, which the INTERFACECONTROLS test below
         ' relies on.
         Dim nombre = UCase(cont.GetType.ToString)
 
@@ -427,7 +427,7 @@ Public Class BarraSuperior
                 Devuelvo = acumulado
             End If
 
-        ElseIf nombre.Contains("INTERFACECONTROLES") Then
+        ElseIf nombre.Contains("INTERFACECONTROLS") Then
             If nombre.Contains(".CASILLATEXTO") Then
                 Dim elcontrol As CasillaTexto = CType(cont, CasillaTexto)
                 If WriteControl Then
@@ -446,7 +446,7 @@ Public Class BarraSuperior
                             Dim num As New Utilidades.Numeros
                             Dim elv As String = num.ConviertoDecimal(Devuelvo, elcontrol._ARK_Numero_Decimales, ValorDecimal)
                             Dim elDefecto As String = num.ConviertoDecimal(dato.ValorDefecto, elcontrol._ARK_Numero_Decimales, ValorDecimal)
-                            Devuelvo = dato.ValorDefecto
+                            Devuelvo = If(elv = elDefecto, dato.ValorDefecto, elv)
                     End Select
                 End If
             End If
