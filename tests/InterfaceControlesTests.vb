@@ -18,16 +18,25 @@ Public Class BarraEstadoTests
 End Class
 
 Public Class BandaSuperiorTests
+    Private Function Zona(ByVal bmp As Bitmap, ByVal es As Func(Of Color, Boolean)) As Rectangle
+        Dim puntos = From x In Enumerable.Range(0, bmp.Width) From y In Enumerable.Range(0, bmp.Height) Where es(bmp.GetPixel(x, y)) Select New Point(x, y)
+        Assert.NotEmpty(puntos)
+        Return Rectangle.FromLTRB(puntos.Min(Function(p) p.X), puntos.Min(Function(p) p.Y), puntos.Max(Function(p) p.X), puntos.Max(Function(p) p.Y))
+    End Function
+
     <Fact>
-    Public Sub PintaTituloYDescripcion()
-        Dim banda As New BandaSuperior With {.Size = New Size(400, 80), .BackColor = Color.White, .BackColor2 = Color.White, ._ARK_Logotipo = BandaSuperior.Logotipo.Quasario}
-        Dim vacia = Colores(Pintar(banda))
-        banda.Titulo = "Buscador de soluciones"
-        Dim conTitulo = Colores(Pintar(banda))
-        banda.Descripcion = "Elija una solucion para el muro"
-        Dim conDescripcion = Colores(Pintar(banda))
-        Assert.NotEqual(vacia.Count, conTitulo.Count)
-        Assert.False(conDescripcion.SetEquals(conTitulo))
+    Public Sub PintaTituloTrasElLogoYDescripcionDebajo()
+        Dim logo As New Bitmap(40, 40)
+        Graphics.FromImage(logo).Clear(Color.Lime)
+        Dim banda As New BandaSuperior With {.Size = New Size(400, 80), .ImagenLateral = logo, .ColorTitulo = Color.Red, .ColorSubTitulo = Color.Blue,
+                                             .Titulo = "Buscador", .Descripcion = "Elija una solucion para el muro"}
+        Dim bmp = Pintar(banda)
+        Dim enLogo = Zona(bmp, Function(c) c.G > 200 AndAlso c.R < 50)
+        Dim enTitulo = Zona(bmp, Function(c) c.R > 100 AndAlso c.G < 50 AndAlso c.B < 50)
+        Dim enDescripcion = Zona(bmp, Function(c) c.B > 100 AndAlso c.R < 50 AndAlso c.G < 50)
+        Assert.True(enTitulo.Left > enLogo.Right, enTitulo.ToString())
+        Assert.True(enDescripcion.Left > enLogo.Right, enDescripcion.ToString())
+        Assert.True(enDescripcion.Top > enTitulo.Bottom, enDescripcion.ToString() & enTitulo.ToString())
     End Sub
 End Class
 
@@ -48,14 +57,12 @@ Public Class CasillaTextoTests
     <Fact>
     Public Sub ElDeslizadorSumaYRestaDentroDeLosLimites()
         Dim caja As New CasillaTexto With {._ARK_TipoDato = CasillaTexto.TipoDato.Real, ._ARK_Numero_Decimales = 1, .valorDecimal = ".",
-                                          ._ARK_MinimunValue = 0, ._ARK_MaximunValue = 2, ._ARK_IncrementoSlider = 0.5}
+                                          ._ARK_MinimunValue = 0, ._ARK_MaximunValue = 2, ._ARK_IncrementoSlider = 0.5, ._ARK_Slider = True}
         Dim valores As New List(Of Single)
         AddHandler caja.SliderCambiado, Sub(v) valores.Add(v)
         caja.Text = "1.5"
-        Dim mas As New PictureBox With {.Name = "ADD"}
-        Dim menos As New PictureBox With {.Name = "DEL"}
-        caja.GetType().GetProperty("_botonAdd", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(caja, mas)
-        caja.GetType().GetProperty("_botonDel", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(caja, menos)
+        Dim mas = caja.Controls.Find("ADD", False).Single()
+        Dim menos = caja.Controls.Find("DEL", False).Single()
         Raise(mas, "OnMouseDown", Mouse())
         Pump(400)
         Raise(mas, "OnMouseUp", Mouse())

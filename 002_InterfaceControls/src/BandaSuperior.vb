@@ -484,6 +484,7 @@ Public Class BandaSuperior
                     ' first paint.
                     PuntoInicioTextoTitulo.X = RectImagen.X + RectImagen.Width + 5
                     PuntoInicioTextoTitulo.Y = 5
+                    PuntoInicioString = PuntoInicioTextoTitulo
                 Else
                     SeparacionInsertada = 30
                     PuntoInicioTextoTitulo.X = PosYTitulo
@@ -542,6 +543,8 @@ Public Class BandaSuperior
                     e.Graphics.Transform = NuevaMatriz
                 End If
                 MargenY = Me.Height - 25
+                ' Horizontal: the description goes below the title, at the title's X.
+                If (_Orientacion = Orientado.Horizontal) Then PuntoInicioTextoTitulo.Y = MargenY
 
                 Dim brochatransparente2 As New SolidBrush(_ColorSubTitulo)
                 e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit

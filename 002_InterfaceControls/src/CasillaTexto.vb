@@ -49,6 +49,25 @@ Public Class CasillaTexto
             _IncrementoSlider = value
         End Set
     End Property
+    ''' <summary>
+    ''' Makes the box a slider: beside its text it shows the ADD and DEL buttons that, held down,
+    ''' step its value by _ARK_IncrementoSlider between the minimum and the maximum.
+    ''' </summary>
+    Public Property _ARK_Slider() As Boolean
+        Get
+            Return _isSlider
+        End Get
+        Set(ByVal value As Boolean)
+            _isSlider = value
+            If _botonAdd Is Nothing Then
+                _botonAdd = New PictureBox With {.Name = "ADD", .Image = My.Resources.nuevo, .Dock = DockStyle.Right, .Width = 16, .BorderStyle = BorderStyle.FixedSingle}
+                _botonDel = New PictureBox With {.Name = "DEL", .Image = My.Resources.eliminar1, .Dock = DockStyle.Right, .Width = 16, .BorderStyle = BorderStyle.FixedSingle}
+                Controls.AddRange({_botonDel, _botonAdd})
+            End If
+            _botonAdd.Visible = value
+            _botonDel.Visible = value
+        End Set
+    End Property
     Public Property _ARK_Numero_Decimales() As Integer
         Get
             Return _NumeroDecimales
