@@ -14,12 +14,16 @@ Public Module Soluciones
 End Module
 
 Public Class PIMListaMurosTests
-    Private Function Lista() As PIMListaMuros
-        Dim l = Mostrar(New PIMListaMuros)
-        l.SetMuros(New Dictionary(Of String, Solution) From {
+    Private Function Muros() As Dictionary(Of String, Solution)
+        Return New Dictionary(Of String, Solution) From {
             {"Q120", Sol("Q120", "120", "48", "40", "1", "4")},
             {"Q95", Sol("Q95", "95", "42", "30", "2")},
-            {"Q200", Sol("Q200", "200", "55", "60", "1")}}).Wait()
+            {"Q200", Sol("Q200", "200", "55", "60", "1")}}
+    End Function
+
+    Private Function Lista() As PIMListaMuros
+        Dim l = Mostrar(New PIMListaMuros)
+        l.SetMuros(Muros()).Wait()
         Return l
     End Function
 
@@ -49,6 +53,9 @@ Public Class PIMListaMurosTests
         Assert.True(l.SetMuro("Q200"))
         Assert.Equal("Q200", elegido.Solution.familia)
         Assert.False(l.SetMuro("Otro"))
+        ' A second set replaces the first.
+        l.SetMuros(Muros()).Wait()
+        Assert.Equal({"Q95", "Q120", "Q200"}, Visibles(l))
     End Sub
 End Class
 

@@ -98,23 +98,35 @@ Public Class BuscadorTests
     End Sub
 
     <Fact>
-    Public Sub SinSolucionElegidaDaElError()
+    Public Sub SinSolucionElegidaOSinSuFamiliaDaElError()
         Dim host = Arrancar()
-        Dim errorVisto As String = Nothing
-        WhenShown(Of Frm_Buscador)(Sub(f)
-                                       Preparar(f, "Ladrillo 11", Nothing)
-                                       For Each m As PIMMuro In CType(Field(Field(f, "_ListadoMuros"), "_Listado"), Control).Controls
-                                           m.Activo = False
-                                       Next
-                                       WhenShown(Of Frm_MessageError)(Sub(m)
-                                                                          errorVisto = CType(Field(m, "_MyMensaje"), Label).Text
-                                                                          m.Close()
-                                                                      End Sub)
-                                       Click(Field(f, "_CrearNuevoMuro"))
-                                       f.Close()
-                                   End Sub)
-        Pulsar(host, "Buscador")
-        Assert.Equal("No ha seleccionado una solución QUASARIO.", errorVisto)
+        Dim errores As New List(Of String)
+        Dim abierta As Boolean
+        Dim familia = Path.Combine(Carpeta, "families", "QUASARIO Q-90.rte")
+        File.Move(familia, familia & ".bak")
+        Try
+            WhenShown(Of Frm_Buscador)(Sub(f)
+                                           Preparar(f, "Ladrillo 11", Nothing)
+                                           For Each m As PIMMuro In CType(Field(Field(f, "_ListadoMuros"), "_Listado"), Control).Controls
+                                               m.Activo = False
+                                           Next
+                                           WhenShown(Of Frm_MessageError)(Sub(m)
+                                                                              errores.Add(CType(Field(m, "_MyMensaje"), Label).Text & "|" & CType(Field(m, "_InfoTecnica"), Control).Text)
+                                                                              m.Close()
+                                                                          End Sub, 2)
+                                           Click(Field(f, "_CrearNuevoMuro"))
+                                           CType(Field(f, "_ListadoMuros"), PIMListaMuros).SetMuro("Q-90")
+                                           Click(Field(f, "_CrearNuevoMuro"))
+                                           abierta = f.Visible
+                                           f.Close()
+                                       End Sub)
+            Pulsar(host, "Buscador")
+        Finally
+            File.Move(familia & ".bak", familia)
+        End Try
+        Assert.StartsWith("No ha seleccionado una solución QUASARIO.|", errores(0))
+        Assert.EndsWith("|No se ha podido cargar la familia [QUASARIO Q-90].", errores(1))
+        Assert.True(abierta)
         host.Close()
     End Sub
 
@@ -299,6 +311,13 @@ Public Class AsistenteTests
                                         WhenShown(Of Frm_MessageError)(Sub(m) m.Close())
                                         Click(Field(Field(f, "_BtnMemoriaCTE"), "_titulo"))
                                         Pump(300)
+                                        ' A replacement that fails leaves the wizard on its last step, to be tried again.
+                                        Dim q140 = Familias.PIMSolutions("Q-140")
+                                        Familias.PIMSolutions.Remove("Q-140")
+                                        WhenShown(Of Frm_MessageError)(Sub(m) m.Close())
+                                        Click(Field(f, "_Siguiente"))
+                                        Familias.PIMSolutions.Add("Q-140", q140)
+                                        Assert.True(f.Visible)
                                         WhenShown(Of Frm_MessageBox)(Sub(m)
                                                                          mensajes.Add(CType(Field(m, "_MyMensaje"), Label).Text)
                                                                          m.Close()
@@ -307,7 +326,7 @@ Public Class AsistenteTests
                                     End Sub)
         Pulsar(host, "Asistente")
         Assert.Equal({"Pladur 70", "Q-70", "Q-115", "Q-140", String.Format("{0:0.00}", 6 * 13.0 + 6 * 35.0) & " €",
-                      String.Format("{0:0.00}", 2 * 57.4 / 100 + 1 * 21.3 / 100) & " m²", "7"}, resumen)
+                      String.Format("{0:0.00}", (0.23 * 30.48 - 4) * 21.3 / 100 + (0.38 * 30.48 - 2) * 57.4 / 100 + (0.23 * 30.48 - 1) * 21.3 / 100) & " m²", "7"}, resumen)
         Dim texto = File.ReadAllText(memoria)
         Assert.DoesNotMatch("%[A-Q]", texto)
         Assert.Contains("Grupo 1A, masa 70", texto)

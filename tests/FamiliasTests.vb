@@ -34,7 +34,7 @@ Public Class FamiliasTests
         Assert.Equal(57.4, longitud, 2)
         Dim tipos = Familias.GetWallTypes(d)
         Assert.Equal(42, tipos("Ladrillo 11").coste)
-        Assert.Equal(Math.Round(0.38 * 0.092903, 2) * 100, tipos("Ladrillo 11").espesor)
+        Assert.Equal(0.38 * 0.3048 * 100, tipos("Ladrillo 11").espesor, 6)
     End Sub
 
     <Fact>
@@ -48,6 +48,8 @@ Public Class FamiliasTests
         Assert.Equal(2, Familias.ChangeFamilyInModel(d, "pladur 70", "QUASARIO Q-90"))
         Assert.Equal(0, Familias.ChangeFamilyInModel(d, "pladur 70", "QUASARIO Q-90"))
         Assert.Equal(-1, Familias.ChangeFamilyInModel(d, Nothing, "QUASARIO Q-90"))
+        Assert.True(Familias.setCurrentWallType(d, "QUASARIO Q-90"))
+        Assert.False(Familias.setCurrentWallType(d, "No existe"))
         Assert.Throws(Of InvalidOperationException)(Sub() CType(d.GetElement(New ElementId(101)), Wall).WallType = Familias.getWallType(d, "Pladur 70"))
     End Sub
 
@@ -57,5 +59,25 @@ Public Class FamiliasTests
         Assert.Equal({"Cocina", "Salon"}, Familias.GetRoomsFromWall(d, d.GetElement(New ElementId(101))))
         Assert.Equal({"Cocina", "Dormitorio"}, Familias.GetRoomsFromWall(d, d.GetElement(New ElementId(103))))
         Assert.Empty(Familias.GetRoomsFromWall(d, d.GetElement(New ElementId(104))))
+    End Sub
+End Class
+
+Public Class WorkingTests
+    <Fact>
+    Public Sub AvisaSinVentanaPadreYTrasUnAvisoAbierto()
+        Dim vistos As New List(Of String)
+        WhenShown(Of Frm_MessageError)(Sub(m)
+                                           vistos.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                           m.Close()
+                                       End Sub)
+        Call New Working().showError("Sin padre")
+        Dim aviso As New Working(New InterfaceControls.MyForm)
+        aviso.Show("Trabajando")
+        WhenShown(Of Frm_MessageBox)(Sub(m)
+                                         vistos.Add(CType(Field(m, "_MyMensaje"), Label).Text)
+                                         m.Close()
+                                     End Sub, 1, "Frm_MessageBox")
+        aviso.Show("Hecho", Nothing, True)
+        Assert.Equal({"Sin padre", "Hecho"}, vistos)
     End Sub
 End Class

@@ -13,6 +13,10 @@ Public Class BarraEstadoTests
                 boton.PerformClick()
             Next
             Assert.Equal(New BarraSuperior.BotonMarcado() {BarraSuperior.BotonMarcado.Ok, BarraSuperior.BotonMarcado.Salir, BarraSuperior.BotonMarcado.Otros}, recibidos.ToArray())
+            ' Hidden once shown: gone at the next layout.
+            barra._ARK_ShowBotonGuardar = False
+            barra.Width += 10
+            Assert.False(CType(Field(barra, "_Guardar"), Button).Visible)
         End Using
     End Sub
 End Class
@@ -37,6 +41,21 @@ Public Class BandaSuperiorTests
         Assert.True(enTitulo.Left > enLogo.Right, enTitulo.ToString())
         Assert.True(enDescripcion.Left > enLogo.Right, enDescripcion.ToString())
         Assert.True(enDescripcion.Top > enTitulo.Bottom, enDescripcion.ToString() & enTitulo.ToString())
+    End Sub
+
+    <Fact>
+    Public Sub DentroDeUnPanelNoMueveElFormulario()
+        Using f As New Form
+            Dim panel As New Panel
+            Dim banda As New BandaSuperior
+            panel.Controls.Add(banda)
+            f.Controls.Add(panel)
+            f.Show()
+            Dim sitio = f.Location
+            Raise(banda, "OnMouseDown", Mouse())
+            Raise(banda, "OnMouseMove", Mouse(60, 40))
+            Assert.Equal(sitio, f.Location)
+        End Using
     End Sub
 End Class
 
@@ -75,6 +94,30 @@ Public Class CasillaTextoTests
         Assert.Equal("0.0", caja.Text)
         Assert.Equal({1.5F, 1.0F, 0.5F, 0.0F}, valores.Take(4))
     End Sub
+
+    <Fact>
+    Public Sub EnPiesYPulgadasElDeslizadorParteDelValor()
+        Dim reg As New RegWin(True)
+        reg.Escribir_Valor("planillas", "Unidades", "3")
+        Try
+            Dim caja As New CasillaTexto With {._ARK_TipoDato = CasillaTexto.TipoDato.Real, .valorDecimal = ".", ._ARK_MaximunValue = -1, ._ARK_IncrementoSlider = 1, ._ARK_Slider = True}
+            caja.Text = "63"
+            Dim mas = caja.Controls.Find("ADD", False).Single()
+            Raise(mas, "OnMouseDown", Mouse())
+            Raise(mas, "OnMouseUp", Mouse())
+            Raise(Field(caja, "_elReloj"), "OnTick")
+            Assert.Equal("64", caja.Text)
+        Finally
+            reg.Borro_valor("planillas", "Unidades")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ConVariasFuentesElAvisoSeDejaLeer()
+        Dim caja = Mostrar(New CasillaTexto With {._ARK_Varias_Fuentes = True}, False)
+        Raise(caja, "OnMouseMove", Mouse())
+        Assert.True(CType(Field(caja, "globo"), ToolTip).AutoPopDelay >= 5000)
+    End Sub
 End Class
 
 Public Class CatalogosTests
@@ -84,10 +127,11 @@ Public Class CatalogosTests
         Dim item As New ItemCatalogo("T-11", "", "Tabique")
         catalogo.items = New Dictionary(Of String, ItemCatalogo) From {{"clave", item}}
         Assert.True(catalogo.CargarCatalago())
-        Dim codigo As String = Nothing
-        AddHandler catalogo.ItemDoubleclick, Sub(s, c) codigo = c
+        Assert.True(catalogo.CargarCatalago())
+        Dim codigos As New List(Of String)
+        AddHandler catalogo.ItemDoubleclick, Sub(s, c) codigos.Add(c)
         Raise(item, "OnDoubleClick")
-        Assert.Equal("T-11", codigo)
+        Assert.Equal({"T-11"}, codigos)
         Assert.Same(item, catalogo.Controls(0))
         Assert.False(New Catalogos().CargarCatalago())
     End Sub
@@ -107,7 +151,12 @@ Public Class CtlProgressBarTests
         barra.Avanzar(2, True)
         Assert.Equal(0, parcial.Value)
         Assert.Equal(2, total.Value)
-        Assert.Equal("40%", porcentaje.Text)
+        Assert.Equal("20%", porcentaje.Text)
+        barra.AvanzarTotal(7)
+        Assert.Equal("90%", porcentaje.Text)
+        barra.Avanzar(3, True)
+        Assert.Equal(10, total.Value)
+        Assert.Equal("100%", porcentaje.Text)
         barra.AvanzarTotal(20)
         Assert.Equal(10, total.Value)
     End Sub
@@ -139,8 +188,12 @@ Public Class PropertiesTests
         Dim col = tabla.AddColumn("accion", "Accion")
         col.style = Properties.styleColumn.button
         tabla.Columns(1) = col
+        col = tabla.AddColumn("tipo", "Tipo")
+        col.style = Properties.styleColumn.ComboBox
+        tabla.Columns(2) = col
         tabla.AddRow("fila1")
         Dim fila = tabla.AddRow("fila2")
+        fila.subItems(2).values.AddRange({"A", "B"})
         For Each par In {New KeyValuePair(Of Integer, String)(0, "Muro"), New KeyValuePair(Of Integer, String)(1, "Ver")}
             Dim celda = fila.subItems(par.Key)
             celda.value = par.Value
@@ -153,6 +206,16 @@ Public Class PropertiesTests
         Click(fila.subItems(1).ctl)
         Assert.Equal("fila2", recibida)
         Assert.Equal("Ver", fila.subItems(1).ctl.Text)
+
+        ' Loading again takes the new width and keeps one entry per value.
+        col = tabla.Columns(0)
+        col.ancho = 120
+        tabla.Columns(0) = col
+        Assert.True(tabla.CargarPropiedades())
+        Dim estilos = CType(Field(tabla, "Tabla"), TableLayoutPanel).ColumnStyles
+        Assert.Equal(3, estilos.Count)
+        Assert.Equal(120.0F, estilos(0).Width)
+        Assert.Equal(2, CType(fila.subItems(2).ctl, ComboBox).Items.Count)
     End Sub
 End Class
 
@@ -161,7 +224,27 @@ Public Class RalreroTests
     Public Sub BotonYGrupoPintanConSusColores()
         Dim boton As New RalreroButton With {.Size = New Size(80, 30), .PredefinedColor = RalreroButton.PredefinedColors.succes, .Text = ""}
         Assert.Contains(Color.FromArgb(144, 206, 0).ToArgb(), Colores(Pintar(boton)))
-        Dim grupo As New RalreroGroupBox With {.Size = New Size(120, 80), .BackColorGroup = Color.FromArgb(10, 200, 30), .Text = "Grupo"}
-        Assert.Contains(Color.FromArgb(10, 200, 30).ToArgb(), Colores(Pintar(grupo)))
+        Dim grupo As New RalreroGroupBox With {.Size = New Size(120, 80), .BackColorGroup = Color.FromArgb(10, 200, 30), .Text = "Grupo",
+                                               .ForeColorTitle = Color.Red, .FontTitle = New Font(FontFamily.GenericSansSerif, 14, FontStyle.Bold)}
+        Using f As New Form
+            f.Controls.Add(grupo)
+            f.Show()
+            Assert.Equal(14.0F, grupo.FontTitle.Size)
+            Dim pintados = Colores(Pintar(grupo))
+            Assert.Contains(Color.FromArgb(10, 200, 30).ToArgb(), pintados)
+            Assert.Contains(Color.Red.ToArgb(), pintados)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ElBotonCentraJuntosImagenYTexto()
+        Dim imagen As New Bitmap(64, 32)
+        Graphics.FromImage(imagen).Clear(Color.Lime)
+        Dim boton As New RalreroButton With {.Size = New Size(250, 40), .Image = imagen, .Text = "Guardar", .ForeColor = Color.Red}
+        Dim bmp = Pintar(boton)
+        Dim columnas = Function(es As Func(Of Color, Boolean)) Enumerable.Range(0, bmp.Width).Where(Function(x) Enumerable.Range(0, bmp.Height).Any(Function(y) es(bmp.GetPixel(x, y)))).ToList()
+        Dim enImagen = columnas(Function(c) c.G > 200 AndAlso c.R < 50)
+        Dim enTexto = columnas(Function(c) c.R > 150 AndAlso c.G < 80 AndAlso c.B < 80)
+        Assert.InRange(enImagen.Min() - (bmp.Width - 1 - enTexto.Max()), -8, 8)
     End Sub
 End Class

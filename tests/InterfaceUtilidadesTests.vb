@@ -7,11 +7,17 @@ Public Class RegWinTests
         Assert.Equal("800", reg.Leer_Valor("PruebaReg\Origen", "Ancho"))
         Assert.Equal("C:\Datos", reg.Leer_Valor("PruebaReg\Origen\Hijo", "Ruta"))
         Assert.Equal({"Ancho=800"}, CType(reg.Leo_lista_valores("PruebaReg\Origen"), String()))
+        Using clave = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Talbeto\Software\PruebaReg\Origen", True)
+            clave.SetValue("Zona", New Byte() {1, 2})
+        End Using
+        Assert.Equal({"Ancho=800", "Zona="}, CType(reg.Leo_lista_valores("PruebaReg\Origen"), String()).OrderBy(Function(s) s))
+        reg.Borro_valor("PruebaReg\Origen", "Zona")
         Assert.Equal("hijo", CType(reg.Leo_lista_valores("PruebaReg\Origen", , , , True), String()).Single().ToLower())
 
         Assert.True(reg.Copiar_clave("PruebaReg\Origen", "PruebaReg\Copia"))
         Assert.Equal("800", reg.Leer_Valor("PruebaReg\Copia", "Ancho"))
         Assert.Equal("C:\Datos", reg.Leer_Valor("PruebaReg\Copia\Hijo", "Ruta"))
+        Assert.False(reg.Copiar_clave("NoExiste\Origen", "PruebaReg\Otra"))
 
         Assert.True(reg.Borro_valor("PruebaReg\Origen", "Ancho"))
         Assert.Null(reg.Leer_Valor("PruebaReg\Origen", "Ancho"))
@@ -29,6 +35,7 @@ Public Class NumerosTests
         Assert.Equal(7.0F, n.Redondear(7.1F, 0.5F))
         Assert.Equal(3.3F, n.Redondear(3.3F, 0))
         Assert.Equal("3.14", n.ConviertoDecimal("3.14159", 2, "."))
+        Assert.Equal("3.14", n.ConviertoDecimal("3,14159", 2, "."))
         Assert.Equal("-0.0", n.ConviertoDecimal("-0", 1, "."))
     End Sub
 End Class
@@ -67,6 +74,15 @@ Public Class DialogosTests
             origen = padre.PointToScreen(boton.Location)
             r = d.PosicionarPopup(padre, popup, boton)
             Assert.Equal(origen.Y + 20, r.Y)
+
+            ' Without a control, the active one is placed from its own container.
+            Dim panel As New Panel With {.Location = New Point(60, 50), .Size = New Size(200, 100)}
+            Dim caja As New TextBox With {.Location = New Point(10, 30)}
+            panel.Controls.Add(caja)
+            padre.Controls.Add(panel)
+            padre.ActiveControl = caja
+            r = d.PosicionarPopup(padre, popup)
+            Assert.Equal(panel.PointToScreen(caja.Location).X, r.X)
         End Using
     End Sub
 End Class
@@ -102,6 +118,13 @@ Public Class MensajesTests
         Assert.Equal("hola", New Mensajes().InputBox("Nombre"))
         WhenShown(Of Form)(Sub(f) f.CancelButton.PerformClick())
         Assert.Null(New Mensajes().InputBox("Nombre", , "x"))
+        Dim sitio As Point
+        WhenShown(Of Form)(Sub(f)
+                               sitio = f.Location
+                               f.CancelButton.PerformClick()
+                           End Sub)
+        Call New Mensajes().InputBox("Nombre", , , 150, 120)
+        Assert.Equal(New Point(150, 120), sitio)
     End Sub
 End Class
 

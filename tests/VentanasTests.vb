@@ -74,12 +74,12 @@ Public Class MyFormTests
     <Fact>
     Public Sub ImprimirAbrePrintScreenConLaImagenDelFormulario()
         Dim f = Ventana()
-        Dim imagen As Image = Nothing
+        Dim imagen As Size
         Dim copia = Path.Combine(Path.GetTempPath(), "pantalla-guardada.png")
         File.Delete(copia)
         Dim aviso As String = Nothing
         WhenShown(Of PrintScreen)(Sub(p)
-                                      imagen = CType(Field(p, "_PictureBox1"), PictureBox).Image
+                                      imagen = CType(Field(p, "_PictureBox1"), PictureBox).Image.Size
                                       Responder(copia, "Open")
                                       WhenShown(Of Form)(Sub(m)
                                                              aviso = m.Text
@@ -89,7 +89,7 @@ Public Class MyFormTests
                                       p.Close()
                                   End Sub)
         Click(Boton(f, "_BotonImprimir"))
-        Assert.Equal(f.Size, imagen.Size)
+        Assert.Equal(f.Size, imagen)
         Assert.Equal("Imprimir formulario", aviso)
         Assert.Equal(f.Size, Image.FromFile(copia).Size)
         Assert.True(Boton(f, "_BotonImprimir").Visible)

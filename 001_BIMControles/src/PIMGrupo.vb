@@ -169,6 +169,10 @@ Public Class PIMGrupo
 
             ' Mouse down on the panel or on either label can toggle the check, but Title_Click
             ' limits it to the title strip.
+            ' A recreated handle runs this again, so the handlers are removed before being added.
+            RemoveHandler Me.MouseDown, AddressOf Title_Click
+            RemoveHandler titulo.MouseDown, AddressOf Title_Click
+            RemoveHandler subtitulo.MouseDown, AddressOf Title_Click
             AddHandler Me.MouseDown, AddressOf Title_Click
             AddHandler titulo.MouseDown, AddressOf Title_Click
             AddHandler subtitulo.MouseDown, AddressOf Title_Click

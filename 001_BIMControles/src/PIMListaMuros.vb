@@ -160,6 +160,10 @@ Public Class PIMListaMuros
 
     Public Async Function SetMuros(lista As Dictionary(Of String, BIMUtilidades.Solution)) As Task
         Me.listaCompleta = New Dictionary(Of String, BIMUtilidades.Solution)
+        ' A new set replaces the walls of the previous one.
+        While Me.Listado.Controls.Count > 0
+            Me.Listado.Controls(0).Dispose()
+        End While
         Dim listSorted As New SortedDictionary(Of String, BIMUtilidades.Solution)
         'Ordenar para jugar con ellos.
         For Each key As String In lista.Keys

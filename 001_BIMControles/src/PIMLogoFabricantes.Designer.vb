@@ -9,6 +9,9 @@ Partial Class PIMLogoFabricantes
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso reloj IsNot Nothing Then
+                reloj.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -79,6 +79,9 @@ Public Class PIMRecintos
     ''' Limpia al control
     ''' </summary>
     Public Sub Clean()
+        While Me.Controlador.Controls.Count > 0
+            Me.Controlador.Controls(0).Dispose()
+        End While
         Me.Controlador.Controls.Clear()
     End Sub
     ''' <summary>

@@ -381,7 +381,8 @@ Public Class BandaSuperior
     Private onFullScreen As Boolean
     Private maximized As Boolean
     Private Sub panel1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
-        If e.Button = MouseButtons.Left Then
+        ' Only a band placed directly on a form moves it.
+        If e.Button = MouseButtons.Left AndAlso MyForm IsNot Nothing Then
             MoviendoForm = True
             ' This is the cursor's offset from the form's top-left corner in screen coordinates.
             ' With cursor X 500 and Left 300, posX = 200; when the cursor reaches 550, Left
@@ -426,7 +427,9 @@ Public Class BandaSuperior
             Dim rect As Rectangle
             rect = New Rectangle(0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height)
 
-            e.Graphics.FillRectangle(New SolidBrush(_BackColour1), rect)
+            Using fondo As New SolidBrush(_BackColour1)
+                e.Graphics.FillRectangle(fondo, rect)
+            End Using
             Dim ImagenFinal As Image = _Imagen
             If (_LogoAuto = True) Then
                 ' Values other than PIM and Quasario, including None, keep the ImagenLateral
@@ -516,6 +519,8 @@ Public Class BandaSuperior
                     FuenteFinal.Dispose()
                 End If
                 e.Graphics.Transform = MatrizOriginal
+                brochatransparente.Dispose()
+                brochatransparente2.Dispose()
             End If
             If (_Descripcion IsNot Nothing) Then
                 Dim format As New StringFormat(StringFormatFlags.FitBlackBox)

@@ -310,12 +310,14 @@ Public Class BarraEstado
 
             If _showWeb Then
                 Dim tamañoWeb As SizeF = e.Graphics.MeasureString(PaginaWeb, FontNomb)
-                ' RecuadroWeb is the hit area for hover and click. It is only refreshed while the
-                ' address is painted. Before the first paint it is empty, so no point hits it.
+                ' RecuadroWeb is the hit area for hover and click, measured while the address is
+                ' painted. Before the first paint, and while it is hidden, it is empty.
                 RecuadroWeb = New Rectangle(5, 0, CInt(tamañoWeb.Width), Me.Height)
                 ' The text is drawn from the vertical middle, and LineAlignment Center centres it
                 ' on that line.
                 e.Graphics.DrawString(PaginaWeb, FontNomb, br, New Point(5, CInt(Me.Height / 2)), sf)
+            Else
+                RecuadroWeb = Rectangle.Empty
             End If
 
             FontNomb.Dispose()
@@ -338,8 +340,8 @@ Public Class BarraEstado
         End Try
     End Sub
     ''' <summary>
-    ''' Lays the buttons out right to left. Guardar sits at the right edge using the full Width.
-    ''' Cancelar and Aceptar each go one button width plus MargenToBotones to the left of the
+    ''' Lays the buttons out right to left, left of the grip when it is shown, and hides those not
+    ''' shown. Cancelar and Aceptar each go one button width plus MargenToBotones to the left of the
     ''' previous one. Example with 80-wide buttons, Width 600, grip on and Guardar hidden: Cancelar
     ''' at 580-82=498, Aceptar at 498-82=416.
     ''' </summary>
@@ -353,9 +355,7 @@ Public Class BarraEstado
             End If
 
             If _showGuardar Then
-                ' This uses Me.Width rather than tamaño, so the grip reservation does not move
-                ' Guardar.
-                Dim pG As Point = New Point(Me.Width - Guardar.Width - MargenToBotones, MargenSupBotones)
+                Dim pG As Point = New Point(tamaño - Guardar.Width - MargenToBotones, MargenSupBotones)
                 ' Location is only assigned when it differs, which avoids a move and relayout on
                 ' every size change.
                 If Not (pG.Equals(Guardar.Location)) Then
@@ -363,6 +363,8 @@ Public Class BarraEstado
                 End If
                 tamaño = Guardar.Location.X
                 Guardar.Visible = True
+            Else
+                Guardar.Visible = False
             End If
 
             If _showCancelar Then
@@ -373,6 +375,8 @@ Public Class BarraEstado
                 End If
                 tamaño = Cancelar.Left
                 Cancelar.Visible = True
+            Else
+                Cancelar.Visible = False
             End If
 
             If _showAceptar Then
@@ -383,6 +387,8 @@ Public Class BarraEstado
                 End If
                 tamaño = Aceptar.Left
                 Aceptar.Visible = True
+            Else
+                Aceptar.Visible = False
             End If
 
         Catch

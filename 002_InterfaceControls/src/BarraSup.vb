@@ -447,9 +447,8 @@ Public Class BarraSup
     ''' Metodo para el boton Maximizar de la ventana
     ''' </summary>
     Private Sub buttonMax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonMax.Click
-        ' maximized records only clicks on this button. It starts False whatever the initial
-        ' WindowState is.
-        If maximized Then
+        ' A form that starts maximized is restored by the first click.
+        If maximized OrElse Me.MyForm.WindowState = FormWindowState.Maximized Then
             maximized = False
             Me.MyForm.WindowState = FormWindowState.Normal
         Else
@@ -590,6 +589,7 @@ Public Class BarraSup
             Dim grafico = Graphics.FromImage(imagenPantalla)
 
             grafico.CopyFromScreen(Me.MyForm.Left, Me.MyForm.Top, 0, 0, tamPantalla.Size, CopyPixelOperation.SourceCopy)
+            grafico.Dispose()
 
             'Mostrar Pantalla a Imprimir
             Dim archivo As String = My.Computer.FileSystem.GetTempFileName
@@ -597,10 +597,12 @@ Public Class BarraSup
                 My.Computer.FileSystem.DeleteFile(archivo)
             End If
             imagenPantalla.Save(archivo, Imaging.ImageFormat.Png)
+            imagenPantalla.Dispose()
 
             Dim formImpresion As New PrintScreen With {.ArchivoImagen = archivo}
             ' The dialog is modal, so the code below runs only after it closes.
             formImpresion.ShowDialog(Me)
+            formImpresion.Dispose()
 
             BotonImprimir.Visible = True
         Catch ex As Exception

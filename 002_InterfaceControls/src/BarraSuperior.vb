@@ -538,11 +538,11 @@ Public Class BarraSuperior
                     GestionoUnControl(cont, True, elparam)
                 End If
             End If
-
+            Return True
         Catch ex As Exception
 
         End Try
-
+        Return False
     End Function
 
     Public Function RecojoParametrosControles(Optional ByVal SalvarToRegistro As Boolean = False, Optional ByVal nomDial As String = Nothing, Optional ByVal ListaControles As Collections.ObjectModel.Collection(Of String) = Nothing)
@@ -779,7 +779,7 @@ Public Class BarraSuperior
             If s.Bounds.Y + s.Bounds.Height > PuntoMaximo.Y Then PuntoMaximo.Y = s.Bounds.Y + s.Bounds.Height
         Next
 
-        imgRect = New Rectangle(PuntoMinimo, PuntoMaximo)
+        imgRect = Rectangle.FromLTRB(PuntoMinimo.X, PuntoMinimo.Y, PuntoMaximo.X, PuntoMaximo.Y)
 
         With _Formul
 

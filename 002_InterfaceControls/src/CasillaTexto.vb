@@ -74,7 +74,7 @@ Public Class CasillaTexto
         End Get
         Set(ByVal value As Integer)
             _NumeroDecimales = value
-            MyBase.Text = _textOriginal
+            Text = _textOriginal
         End Set
     End Property
     Public Property _ARK_TipoDato() As TipoDato
@@ -204,7 +204,7 @@ Public Class CasillaTexto
                 ' solo admitimos numeros y el punto decimal.
                 Dim para_comparar As Integer = Asc(MyBase.Text.Substring(0, 1))
                 If (para_comparar > 47 And para_comparar < 58) Or para_comparar = 46 Or para_comparar = 45 Then
-                    result = MyBase.Text
+                    result = Text
                 End If
             End If
         Catch ex As Exception

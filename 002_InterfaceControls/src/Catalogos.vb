@@ -30,6 +30,7 @@ Imports System.Windows.Forms
                 ' Every value in items must be an ItemCatalogo; on double-click its id is
                 ' reported, not the key.
                 Dim elItem As ItemCatalogo = _items.item(key)
+                RemoveHandler elItem.DoubleClick, AddressOf Item_doubleclick
                 AddHandler elItem.DoubleClick, AddressOf Item_doubleclick
                 elItem.Size = New Size(200, 114)
                 Me.Controls.Add(elItem)

@@ -157,8 +157,8 @@ Public Class CtlProgressBar
                 BarraParcial.Value = BarraParcial.Minimum
 
                 If SumarTotal Then
-                    ' The total bar advances by IncrementoTotal, not by cantidad.
-                    BarraTotal.Value = BarraTotal.Value + IncrementoTotal
+                    ' The total bar advances by IncrementoTotal, not by cantidad, up to its Maximum.
+                    BarraTotal.Value = Math.Min(BarraTotal.Value + IncrementoTotal, BarraTotal.Maximum)
                 End If
 
             End If
@@ -168,9 +168,9 @@ Public Class CtlProgressBar
     End Sub
 
     Private Function CalculatePorcentaje()
-        ' The total bar's Value is multiplied by its Step. For example, Value 5, Step 10 and
-        ' Maximum 100 give 50%.
-        Dim porcentage = CInt(Fix((BarraTotal.Value * BarraTotal.Step * 100.0) / BarraTotal.Maximum * 1.0))
+        ' The total bar's Value already holds every step. For example, Value 50 and Maximum 100
+        ' give 50%.
+        Dim porcentage = CInt(Fix((BarraTotal.Value * 100.0) / BarraTotal.Maximum * 1.0))
         If porcentage > 100 Then
             porcentage = CInt(Fix(porcentage / 100.0))
         End If

@@ -177,13 +177,13 @@ Public Class LabelMensaje
         Me.ForeColor = _color
     End Sub
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
-        ' The background is painted before the base paint, so the image and text draw over it.
-        MyBase.OnPaintBackground(e)
-        MyBase.OnPaint(e)
         Try
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
         Catch ex As Exception
         End Try
+        ' The background is painted before the base paint, so the image and text draw over it.
+        MyBase.OnPaintBackground(e)
+        MyBase.OnPaint(e)
     End Sub
     ''' <summary>
     ''' Measuring wraps the text at the control width. When onlyMeasure is False, or on any

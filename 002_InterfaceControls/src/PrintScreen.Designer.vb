@@ -11,6 +11,10 @@ Partial Class PrintScreen
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' Releases the image file that the preview holds open.
+            If disposing AndAlso PictureBox1.Image IsNot Nothing Then
+                PictureBox1.Image.Dispose()
+            End If
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -21,6 +21,7 @@ Public Class PrintScreen
                 Me.DialogsPrintDocument.Print()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Imprimir formulario")
         End Try
     End Sub
 
@@ -36,7 +37,7 @@ Public Class PrintScreen
     Public ArchivoImagen As String = ""
     Private Sub PrintScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            ' Image.FromFile keeps the file open while the image is shown.
+            ' Image.FromFile keeps the file open until the form is disposed.
             Me.PictureBox1.Image = Image.FromFile(Me.ArchivoImagen)
         Catch ex As Exception
         End Try
@@ -63,8 +64,10 @@ Public Class PrintScreen
                     MsgBox("El archivo de imagen ha sido guardado ok.", MsgBoxStyle.Information, "Imprimir formulario")
                 End If
             End With
+            ElDialog.Dispose()
             ElDialog = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Imprimir formulario")
         End Try
 
     End Sub

@@ -301,8 +301,7 @@ Public Class Properties
 
     Public Function CargarPropiedades() As Boolean
         Try
-            ' Returns False only when a collection is Nothing; errors during layout are caught and
-            ' True is still returned.
+            ' Returns False when a collection is Nothing or the layout fails.
             If (Columns Is Nothing) Then Return False
             If (Rows Is Nothing) Then Return False
 
@@ -311,6 +310,8 @@ Public Class Properties
                 ' set.
                 .CellBorderStyle = Me.CellBorderStyle
                 .Controls.Clear()
+                .ColumnStyles.Clear()
+                .RowStyles.Clear()
                 .ColumnCount = Columns.Count
                 For Each colkey As Integer In Columns.Keys
                     Dim col As Column = Columns(colkey)
@@ -341,7 +342,7 @@ Public Class Properties
             UpdateControl()
 
         Catch ex As Exception
-
+            Return False
         End Try
         Return True
     End Function
@@ -447,6 +448,7 @@ Public Class Properties
                         btn.Text = row.subItems(colId).value
                     ElseIf (TypeOf ctl Is ComboBox) Then
                         Dim cmb As ComboBox = ctl
+                        cmb.Items.Clear()
                         For Each r As String In row.subItems(colId).values
                             cmb.Items.Add(r)
 

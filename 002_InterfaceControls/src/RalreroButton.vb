@@ -161,7 +161,8 @@ Public Class RalreroButton
             Dim ClientRec As Rectangle = DisplayRectangle
             ' One pixel in, so the border pen stays inside the client area.
             ClientRec.Inflate(-1, -1)
-            Dim Area As New Region(RoundedRectangle(ClientRec, redondeo))
+            Dim Contorno As GraphicsPath = RoundedRectangle(ClientRec, redondeo)
+            Dim Area As New Region(Contorno)
             Dim _NewColor As Color = _color 'Ponemos el color especificado...
             ' A predefined scheme takes precedence over Color, and the disabled grey takes
             ' precedence over both.
@@ -194,6 +195,7 @@ Public Class RalreroButton
                 ' Compares colour values, so the blue hover applies to any colour equal to
                 ' _talbeto, including one set through Color.
                 If (_NewColor = _talbeto) Then
+                    myBrush.Dispose()
                     myBrush = New SolidBrush(InterfaceDialogos.Azul)
                 End If
             End If
@@ -207,9 +209,10 @@ Public Class RalreroButton
             End Try
 
             If _NewColor = _talbeto And RatonSobre = True Then
+                p.Dispose()
                 p = New Pen(InterfaceDialogos.Azul)
             End If
-            e.Graphics.DrawPath(p, RoundedRectangle(ClientRec, redondeo))
+            e.Graphics.DrawPath(p, Contorno)
 
             ptCentro.X = Me.ClientRectangle.Left + (Me.ClientRectangle.Width / 2)
             ptCentro.Y = Me.ClientRectangle.Top + (Me.ClientRectangle.Height / 2)
@@ -223,9 +226,9 @@ Public Class RalreroButton
                 Dim ancho As Single = Me.Image.Size.Width
                 Dim alto As Single = Me.Image.Size.Height
                 Dim AnchoCubierto As Single = _sizeText.Width + ancho + MargenImg
-                ' With centre 50, text 60 wide and image 16 wide: image X = 50 - 30 - 8 = 12, and
-                ' text centre = 50 + (16 + 8) / 2 = 62.
-                ptImagen.X = ptCentro.X - ((_sizeText.Width) / 2) - MargenImg
+                ' Image and text are centred together. With centre 50, text 60 wide and image 16
+                ' wide: image X = 50 - (60 + 16 + 8) / 2 = 8, and text centre = 50 + (16 + 8) / 2 = 62.
+                ptImagen.X = ptCentro.X - AnchoCubierto / 2
                 ptImagen.Y = ptCentro.Y - alto / 2
                 ptCentro.X = ptCentro.X - ((_sizeText.Width - AnchoCubierto) / 2)
             End If
@@ -248,6 +251,7 @@ Public Class RalreroButton
             myBrush.Dispose()
             p.Dispose()
             Area.Dispose()
+            Contorno.Dispose()
         Catch ex As Exception
 
         End Try

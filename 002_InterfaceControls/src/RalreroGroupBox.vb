@@ -57,6 +57,7 @@ Public Class RalreroGroupBox
         End Set
     End Property
     Dim _BackColorGroup As Color = Color.FromArgb(254, 254, 254)
+    Dim _BackColorGroupPropio As Boolean = False
     Dim _ForeColorGroup As Color = Color.Black
     Public Property ForeColorGroup() As Color
         Get
@@ -77,12 +78,14 @@ Public Class RalreroGroupBox
         End Get
         Set(ByVal Value As Color)
             _BackColorGroup = Value
+            _BackColorGroupPropio = True
             If Me.DesignMode Then
                 Invalidate()
             End If
         End Set
     End Property
     Dim _fontTitle As Font = New Font("Microsoft San serif", 9.75!, FontStyle.Bold)
+    Dim _fontTitlePropia As Boolean = False
 
     Dim GlobalFont As FontFamily
     Public Property FontTitle() As Font
@@ -91,6 +94,7 @@ Public Class RalreroGroupBox
         End Get
         Set(ByVal Value As Font)
             _fontTitle = Value
+            _fontTitlePropia = True
             If Me.DesignMode Then
                 Invalidate()
             End If
@@ -134,12 +138,17 @@ Public Class RalreroGroupBox
     Private Sub BarraSup_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         Try
             Me.BackColor = Color.Transparent
-            ' Replaces FontTitle with a regular-style copy of Font and resets BackColorGroup.
-            ' Values set before the handle exists are lost here.
-            _fontTitle = New Font(Me.Font.FontFamily, Me.Font.Size, FontStyle.Regular)
+            ' FontTitle becomes a regular-style copy of Font and BackColorGroup a light grey,
+            ' unless the caller has set them.
+            If Not _fontTitlePropia Then
+                _fontTitle.Dispose()
+                _fontTitle = New Font(Me.Font.FontFamily, Me.Font.Size, FontStyle.Regular)
+            End If
 
-            _BackColorGroup = Color.FromArgb(250, 250, 250)
-            WithTitle = Me.CreateGraphics.MeasureString(Text, _fontTitle, Me.Width).Width
+            If Not _BackColorGroupPropio Then _BackColorGroup = Color.FromArgb(250, 250, 250)
+            Using g As Graphics = Me.CreateGraphics
+                WithTitle = g.MeasureString(Text, _fontTitle, Me.Width).Width
+            End Using
 
         Catch ex As Exception
 
@@ -154,7 +163,7 @@ Public Class RalreroGroupBox
         ' frame and caption are never drawn.
         MyBase.OnPaintBackground(e)
         Try
-            Dim colorTitulo As Color = InterfaceDialogos.Negro
+            Dim colorTitulo As Color = _ForeColorTitle
             ' A disabled box uses light grey for both the border and the title.
             If Me.Enabled = False Then
                 colorTitulo = Color.LightGray

@@ -100,7 +100,7 @@ Public Class RegWin
 
             regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Path, True)
             If regKey Is Nothing Then
-                Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path)
+                Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path).Close()
                 regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Path, True)
                 If regKey Is Nothing Then
                     Return False
@@ -130,7 +130,7 @@ Public Class RegWin
     ''' <param name="key"></param>
     ''' <param name="buffer"></param>
     ''' <returns></returns>
-    Public Function Escribir_Valor(Titulo As String, key As String, buffer As String, Optional NO_config As Boolean = False, Optional errorde As Boolean = False, Optional ByVal SICrear As Boolean = True) As Boolean
+    Public Function Escribir_Valor(Titulo As String, key As String, buffer As String, Optional NO_config As Boolean = False, Optional ByRef errorde As Boolean = False, Optional ByVal SICrear As Boolean = True) As Boolean
         Dim path As String = ""
         ' Nothing is refused before the registry is touched. An empty string is written as an
         ' empty value.
@@ -176,11 +176,13 @@ Public Class RegWin
                 Return False
             End If
 
-            ' With throwOnMissing True, a missing value throws and the Catch returns False.
+            ' With throwOnMissing True, a missing value throws and the Catch closes the key and
+            ' returns False.
             regKey.DeleteValue(nombreclave, True)
             regKey.Close()
             Return True
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             Return False
         End Try
     End Function
@@ -208,6 +210,7 @@ Public Class RegWin
             regKey.Close()
             Return True
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             Return False
         End Try
     End Function
@@ -245,6 +248,7 @@ Public Class RegWin
             regKey.Close()
             Return True
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             Return False
         End Try
     End Function
@@ -269,6 +273,7 @@ Public Class RegWin
             Creo_clave_registro(Titulo, True, no_config)
             Return True
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             Return False
         End Try
     End Function
@@ -319,6 +324,7 @@ Public Class RegWin
             If regKey Is Nothing Then
                 Return False
             End If
+            regKey.Close()
             Return True
         Catch ex As Exception
             Return False
@@ -360,6 +366,7 @@ Public Class RegWin
 
                 For Each value As String In vlrs
                     Cadena = value
+                    Buffer = Nothing
                     If regKey.GetValue(value) IsNot Nothing Then
                         Select Case regKey.GetValueKind(value)
                             Case Microsoft.Win32.RegistryValueKind.Binary
@@ -388,11 +395,13 @@ Public Class RegWin
                 Next
 
             End If
+            regKey.Close()
             If Devuelve_Datos Then
                 Return datos
             End If
             Return lista
         Catch ex As Exception
+            If regKey IsNot Nothing Then regKey.Close()
             Return False
         End Try
     End Function
@@ -426,6 +435,7 @@ Public Class RegWin
         Dim colaD = titulo_d.Substring(val + 1)
 
         Dim regkeyOrigen = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cabeza, True)
+        If regkeyOrigen Is Nothing Then Return False
 
         Dim regkeyD = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cabezaD, True)
         If regkeyD Is Nothing Then
@@ -437,7 +447,10 @@ Public Class RegWin
             regkeyD = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(cabezaD, True)
         End If
 
-        Return CopyKey(regkeyOrigen, regkeyD, colaT, colaD)
+        Dim copiada = CopyKey(regkeyOrigen, regkeyD, colaT, colaD)
+        regkeyOrigen.Close()
+        regkeyD.Close()
+        Return copiada
 
     End Function
 
@@ -556,10 +569,15 @@ Public Class RegWin
         ' Open the sourceKey we are copying from
         Dim sourceKey As Microsoft.Win32.RegistryKey
         sourceKey = parentKey.OpenSubKey(keyNameToCopy)
+        If sourceKey Is Nothing Then
+            destinationKey.Close()
+            Return False
+        End If
 
         RecurseCopyKey(sourceKey, destinationKey)
-        ' The result is always True. A missing source key or a failed write is swallowed inside
-        ' RecurseCopyKey.
+        ' A failed write is swallowed inside RecurseCopyKey.
+        sourceKey.Close()
+        destinationKey.Close()
         Return True
     End Function
 
@@ -572,13 +590,9 @@ Public Class RegWin
             ' Copy all the values
             For Each currentValueName As String In sourceKey.GetValueNames()
 
-                Dato = sourceKey.GetValue(currentValueName)
-
-                ' SetValue without a kind infers one from the object: Integer becomes DWord,
-                ' String() becomes MultiString, Byte() becomes Binary, and anything else is stored
-                ' as a string of its text. QWord values therefore arrive as strings, and
-                ' ExpandString values, already expanded by GetValue, are stored as plain strings.
-                destinationKey.SetValue(currentValueName, Dato)
+                ' Read unexpanded and written with the source's kind, so every value keeps its kind.
+                Dato = sourceKey.GetValue(currentValueName, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames)
+                destinationKey.SetValue(currentValueName, Dato, sourceKey.GetValueKind(currentValueName))
             Next
             ' Copy all the sub keys (not their contents)
             For Each currentKeyName As String In sourceKey.GetSubKeyNames()
@@ -589,6 +603,8 @@ Public Class RegWin
 
                 ' Call this functin again, recursively.
                 RecurseCopyKey(currentSubKey, destinationSubKey)
+                currentSubKey.Close()
+                destinationSubKey.Close()
 
             Next
 

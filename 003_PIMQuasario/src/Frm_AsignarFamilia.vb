@@ -18,8 +18,9 @@ Public Class Frm_AsignarFamilia
     Public isAuto As Boolean = False
     Public Recintos As List(Of String) = Nothing
     Public wallToChange As Object = Nothing
-    Public Sub New()
+    Public Sub New(Optional auto As Boolean = False)
         InitializeComponent()
+        isAuto = auto
         If isAuto = True Then
             hkeyReg = "Planillas\Talbeto\AsignarFamiliaAuto"
         End If
@@ -75,6 +76,7 @@ Public Class Frm_AsignarFamilia
         End Try
     End Sub
     Private Sub ReadDatosRecintos()
+        Dim file As System.IO.StreamReader = Nothing
         Try
             RecintoA.isAuto = isAuto
             RecintoB.isAuto = isAuto
@@ -84,7 +86,6 @@ Public Class Frm_AsignarFamilia
             If (My.Computer.FileSystem.FileExists(rutaRD)) Then
                 Dim nameRecintos As New List(Of String)
                 FamiliesForRooms = New List(Of FamilyRoom)
-                Dim file As System.IO.StreamReader
                 file = My.Computer.FileSystem.OpenTextFileReader(rutaRD, System.Text.Encoding.GetEncoding(1252))
                 Dim l As Integer = 0
                 Dim linea As String
@@ -115,6 +116,7 @@ Public Class Frm_AsignarFamilia
                         l += 1
                     End If
                 Loop Until linea Is Nothing
+                file.Close()
                 RecintoA.LoadRecintos(nameRecintos)
                 RecintoB.LoadRecintos(nameRecintos)
 
@@ -135,6 +137,7 @@ Public Class Frm_AsignarFamilia
                 msgError.showError("No se ha podido encontrar el archivo", "No existe el archivo [" & rutaRD & "] en su ordenador.")
             End If
         Catch ex As Exception
+            If file IsNot Nothing Then file.Close()
             msgError.showError(Nothing, ex.Message)
         End Try
     End Sub
@@ -163,6 +166,7 @@ Public Class Frm_AsignarFamilia
                     Me.BtnFicha.Tag = SolutionOfQuasario.ficha
                     ' The image is cleared first so that a missing jpg shows nothing instead of
                     ' the previous solution's image.
+                    If Me.ImagenWall.Image IsNot Nothing Then Me.ImagenWall.Image.Dispose()
                     Me.ImagenWall.Image = Nothing
                     Dim file As String = RevitUtilities.Directories.PathAddinRevit & "\images\" & SolutionOfQuasario.imagen & ".jpg"
                     If My.Computer.FileSystem.FileExists(file) Then

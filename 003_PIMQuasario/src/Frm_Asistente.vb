@@ -230,8 +230,9 @@ Public Class Frm_Asistente
 
     ' lo que hay que hacer es cambiar las familias de carril de los muros por las que ha elegido en el asistente
     Private Function RealizoCambiosModelo() As Boolean
+        Dim dlgIniciando As RevitUtilities.Working = Nothing
         Try
-            Dim dlgIniciando As New RevitUtilities.Working(Me)
+            dlgIniciando = New RevitUtilities.Working(Me)
             dlgIniciando.Show("Importando las familias QUASARIO que se van a utilizar en su proyecto.", Nothing, False)
             ' Every key is visited, including step 4, in the order the steps were added.
             For Each x In pasos.Keys ' los pasos
@@ -249,6 +250,7 @@ Public Class Frm_Asistente
             dlgIniciando.Show("Las familias seleccionadas de su proyecto han sido cambiadas por familias QUASARIO.", Nothing, True)
             Return True
         Catch ex As Exception
+            If dlgIniciando IsNot Nothing Then dlgIniciando.close(0)
             msgError.showError(Nothing, ex.Message)
         End Try
         Return False
@@ -307,13 +309,15 @@ Public Class Frm_Asistente
             GuardoParametroPaso()
             pasoActual += 1
             ' Pressing Siguiente on step 4 leads here. The model is changed, and the form closes
-            ' only if every family was replaced.
+            ' only if every family was replaced; otherwise it stays on step 4 to try again.
             If pasoActual = 5 Then
                 ' aquí hay que reemplazar las clases en el modelo
 
                 If RealizoCambiosModelo() Then
                     Me.Barrasuperior.CerrarVentana(InterfaceControls.BarraSuperior.BotonMarcado.BotonIzq, False, "")
                     Me.Close()
+                Else
+                    pasoActual = 4
                 End If
             Else
                 ActualizarWizard()

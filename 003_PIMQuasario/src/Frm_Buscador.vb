@@ -162,7 +162,7 @@ Public Class Frm_Buscador
     Private Sub DownUsos_Click(sender As Object, e As EventArgs) Handles DownUsos.Click
         Try
             Dim listadoUsos As New Frm_ListadoUsos
-            Dim pos As Point = New Point(Me.ValorUso.PointToScreen(Me.ValorUso.Location))
+            Dim pos As Point = New Point(Me.ValorUso.Parent.PointToScreen(Me.ValorUso.Location))
             pos.Y = pos.Y + Me.DownUsos.Height - 2
             With listadoUsos
                 .usoSelected = Me.ValorUso.Text
@@ -209,7 +209,7 @@ Public Class Frm_Buscador
 
     ''' <summary>
     ''' Stores the current settings, then imports the selected solution's family into the document.
-    ''' Returns Nothing when no wall is selected or the import throws. Callers treat Nothing as "do
+    ''' Returns Nothing when no wall is selected or the import fails. Callers treat Nothing as "do
     ''' nothing".
     ''' </summary>
     Private Function getFamiliaAplicar() As String
@@ -219,11 +219,15 @@ Public Class Frm_Buscador
             Dim currentMuro = Me.ListadoMuros.getMuroActivo
             If currentMuro IsNot Nothing Then
                 currentFamily = currentMuro.Solution.ArchivoFamilia
-                Familias.ImportWallFamily(ApplicationRevit.getCurrentDocument, currentFamily)
+                If Not Familias.ImportWallFamily(ApplicationRevit.getCurrentDocument, currentFamily) Then
+                    msgError.showError(Nothing, "No se ha podido cargar la familia [" & currentFamily & "].")
+                    currentFamily = Nothing
+                End If
             Else
                 msgError.showError("No ha seleccionado una solución QUASARIO.", "Debe seleccionar en la lista el muro que desea aplicar o usar en su proyecto.")
             End If
         Catch ex As Exception
+            currentFamily = Nothing
             msgError.showError(Nothing, ex.Message)
         End Try
         Return currentFamily

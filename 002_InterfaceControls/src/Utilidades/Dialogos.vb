@@ -49,7 +49,7 @@ Public Class Dialogos
                                 Chr(13) &
                                 "Si quiere cambiar este dato en todas las entidades," &
                                 Chr(13) & mensa & "."
-            globo.AutoPopDelay = 100
+            globo.AutoPopDelay = 5000
             globo.ReshowDelay = 5000 'and only after 5 seconds
             globo.ToolTipTitle = titulo
             globo.SetToolTip(sender, mensaje)
@@ -148,10 +148,9 @@ Public Class Dialogos
             punto = Cursor.Position
         Else
             If ElControl Is Nothing Then
-                rectangulo = _FormPadre.activeControl.bounds
-            Else
-                rectangulo = ElControl.Bounds
+                ElControl = _FormPadre.activeControl
             End If
+            rectangulo = ElControl.Bounds
             punto.X = rectangulo.X
             punto.Y = rectangulo.Y
             ' Bounds are in the parent's client coordinates, so they are converted through the

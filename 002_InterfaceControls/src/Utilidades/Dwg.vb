@@ -38,7 +38,8 @@ Public Class dwg
                     If imageType = 2 Then
                         ' code to copy autocad images from stream
                         ' as bitmap with transparency...
-
+                        ' The bit count and the image size are read from the image's own header.
+                        fstream.Seek(imageStart, SeekOrigin.Begin)
                         binReader.ReadBytes(14)
                         Dim huser As UShort = binReader.ReadUInt16()
                         binReader.ReadBytes(4)

@@ -175,7 +175,9 @@ Public Class InterfaceDialogos
                 formCoordinates = New Rectangle(0, 0, ControlPadre.ClientRectangle.Width, ControlPadre.ClientRectangle.Height)
                 bB = New SolidBrush(ControlPadre.BackColor)
                 e.Graphics.FillRectangle(bB, formCoordinates)
+                bB.Dispose()
             End If
+            Dim bordePropio As Boolean = colorBorde Is Nothing
             If colorBorde Is Nothing Then
                 colorBorde = New Pen(Color.FromArgb(120, Negro))
             End If
@@ -200,6 +202,7 @@ Public Class InterfaceDialogos
                 .AddLine(bottomRight, topRight)
                 e.Graphics.DrawPath(colorBorde, gp)
                 gp.Dispose()
+                If bordePropio Then colorBorde.Dispose()
             End With
             ControlPadre.ResumeLayout(False)
         Catch ex As Exception
@@ -246,6 +249,7 @@ Public Class InterfaceDialogos
         gr.DrawImage(original, New Rectangle(0, 0, original.Width, original.Height), 0, 0, _
             original.Width, original.Height, GraphicsUnit.Pixel, attrs)
         gr.Dispose()
+        attrs.Dispose()
 
         Return result
     End Function

@@ -73,6 +73,7 @@ Public Class Mensajes
             If Xpos = -1 Or Ypos = -1 Then
                 .StartPosition = FormStartPosition.CenterParent
             Else
+                .StartPosition = FormStartPosition.Manual
                 .Top = Ypos
                 .Left = Xpos
             End If
@@ -80,6 +81,7 @@ Public Class Mensajes
                 strResponse = tbxResponse.Text
             End If
         End With
+        frmAskForm.Dispose()
         Return strResponse
     End Function
 

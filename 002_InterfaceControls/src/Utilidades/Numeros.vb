@@ -20,11 +20,11 @@ Public Class Numeros
             Dim L As Integer = GetUserDefaultLCID
             intResult = GetLocaleInfo(L, LOCALE_SDECIMAL, vbNullString, 0)
             ' With a zero buffer, GetLocaleInfo returns the length including the terminating null,
-            ' so "," gives 2 and a 1-character buffer.
+            ' so "," gives 2: the buffer holds both and the separator is the first character.
             Buffersize = intResult - 1
-            Tmp = Space(Buffersize)
-            GetLocaleInfo(L, LOCALE_SDECIMAL, Tmp, Buffersize)
-            DecimalSeparator = Tmp
+            Tmp = Space(intResult)
+            GetLocaleInfo(L, LOCALE_SDECIMAL, Tmp, intResult)
+            DecimalSeparator = Left(Tmp, Buffersize)
         End Get
         Set(ByVal value As String)
             ' Only "." or "," is written, and only when it differs from the current value.
@@ -65,9 +65,9 @@ Public Class Numeros
             Dim negative = False
             If ValorDecimal = "" Then ValorDecimal = DecimalSeparator
             Dim ci As CultureInfo = System.Globalization.CultureInfo.InvariantCulture
-            ' Parsed with the invariant culture, so "." is the decimal point. As a Single, digits
-            ' beyond about seven significant figures are lost.
-            Dim nuu = Convert.ToSingle(value, ci)
+            ' A comma is taken as the decimal point, as "." is in the invariant culture. As a
+            ' Single, digits beyond about seven significant figures are lost.
+            Dim nuu = Convert.ToSingle(value.Replace(",", "."), ci)
 
             ' A precision of 2 gives "#0.00". The result always uses "." whatever the locale.
             Dim mask As String = "#0."

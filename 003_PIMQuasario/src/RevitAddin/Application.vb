@@ -55,8 +55,9 @@ Public Class Application
         Dim muro As Wall = TryCast(uidoc.Document.GetElement(ids.First()), Wall)
         If muro Is Nothing OrElse muro.UniqueId = ultimoMuro Then Return
         ultimoMuro = muro.UniqueId
-        Dim frm As New Frm_AsignarFamilia With {.isAuto = True, .Recintos = Familias.GetRoomsFromWall(uidoc.Document, muro), .wallToChange = muro}
+        Dim frm As New Frm_AsignarFamilia(True) With {.Recintos = Familias.GetRoomsFromWall(uidoc.Document, muro), .wallToChange = muro}
         frm.ShowDialog(ApplicationRevit.GetRevitWindowHandle)
+        frm.Dispose()
     End Sub
 
 End Class

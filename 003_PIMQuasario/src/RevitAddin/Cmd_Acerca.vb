@@ -23,6 +23,7 @@ Public Class Cmd_Acerca
         ' ShowDialog returns only after the window closes, by which time its Closing handler has
         ' called SalvoPosicionVentanaActual.
         frm.ShowDialog(RevitUtilities.ApplicationRevit.GetRevitWindowHandle)
+        frm.Dispose()
         ' Succeeded is returned however the window was closed.
         Return Autodesk.Revit.UI.Result.Succeeded
     End Function

@@ -27,6 +27,7 @@ Public Class Cmd_Asistente
         ' ShowDialog blocks until the wizard closes, with the handle from GetRevitWindowHandle as
         ' its owner.
         frm.ShowDialog(RevitUtilities.ApplicationRevit.GetRevitWindowHandle)
+        frm.Dispose()
         Return Autodesk.Revit.UI.Result.Succeeded
     End Function
 

@@ -38,6 +38,7 @@ Public Class Cmd_Buscador
                     Familias.setCurrentWallType(rvtDoc, familyToUse)
             End Select
         End If
+        frm.Dispose()
         frm = Nothing
         Return Autodesk.Revit.UI.Result.Succeeded
     End Function

@@ -19,6 +19,7 @@ Public Class Cmd_CargarModelo
         ' Unlike the other commands, no owner is passed, so Windows Forms uses the active window
         ' as owner.
         frm.ShowDialog()
+        frm.Dispose()
 
         ' Succeeded is returned whatever the form did.
         Return Autodesk.Revit.UI.Result.Succeeded

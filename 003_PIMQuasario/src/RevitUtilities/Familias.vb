@@ -18,11 +18,11 @@ Public Class Familias
 
         PIMSolutions = New Dictionary(Of String, Solution)
 
+        Dim objReader As System.IO.StreamReader = Nothing
         Try
             file = Directories.PathAddinRevit + "\" + file
 
             If My.Computer.FileSystem.FileExists(file) Then
-                Dim objReader As System.IO.StreamReader
                 ' Code page 1252 is Windows Western European, so the file must be saved in it for
                 ' accented text to read correctly.
                 objReader = My.Computer.FileSystem.OpenTextFileReader(file, System.Text.Encoding.GetEncoding(1252))
@@ -82,6 +82,7 @@ Public Class Familias
                 Return False
             End If
         Catch ex As Exception
+            If objReader IsNot Nothing Then objReader.Close()
             Return False
         End Try
 
@@ -97,11 +98,11 @@ Public Class Familias
 
         PIMUses = New Dictionary(Of String, List(Of String))
 
+        Dim objReader As System.IO.StreamReader = Nothing
         Try
             file = Directories.PathAddinRevit + "\" + file
 
             If My.Computer.FileSystem.FileExists(file) Then
-                Dim objReader As System.IO.StreamReader
                 objReader = My.Computer.FileSystem.OpenTextFileReader(file, System.Text.Encoding.GetEncoding(1252))
 
                 Dim i As Integer = 0
@@ -136,6 +137,7 @@ Public Class Familias
                 Return False
             End If
         Catch ex As Exception
+            If objReader IsNot Nothing Then objReader.Close()
             Return False
         End Try
 
@@ -237,7 +239,8 @@ Public Class Familias
                         If parameter.Definition.Name.ToLower = "costo" Then
                             datos.coste = parameter.AsDouble()
                         ElseIf parameter.Definition.Name.ToLower = "anchura" Then
-                            datos.espesor = sqFootToSquareM(parameter.AsDouble()) * 100
+                            ' The width comes in feet: 0.3048 m each, given in centimetres.
+                            datos.espesor = parameter.AsDouble() * 0.3048 * 100
                         End If
                     End If
                 Next
@@ -292,6 +295,8 @@ Public Class Familias
         ' under the add-in folder.
         Dim filename As String = Directories.PathAddinRevit + "\families\" + FamilyName + ".rte"
         Dim path As Boolean = My.Computer.FileSystem.FileExists(filename)
+        Dim doc2 As Document = Nothing
+        Dim delIt As Transaction = Nothing
 
         Try
 
@@ -304,7 +309,7 @@ Public Class Familias
             ' Copying the wall instance brings its WallType into this document along with it; the
             ' copied instances are then deleted in their own transaction, so only the type
             ' remains.
-            Dim doc2 As Document = ApplicationRevit.application.OpenDocumentFile(filename)
+            doc2 = ApplicationRevit.application.OpenDocumentFile(filename)
             If doc2 IsNot Nothing Then
                 Dim list As IList(Of Element) = New FilteredElementCollector(doc2).OfClass(GetType(Wall)).ToElements()
                 If list.Count > 0 Then
@@ -315,7 +320,7 @@ Public Class Familias
 
                     Dim cop As ICollection(Of ElementId) = CopyWalls(doc2, doc, id1)
 
-                    Dim delIt As New Transaction(doc, "DalvaLio_1")
+                    delIt = New Transaction(doc, "DalvaLio_1")
                     delIt.Start()
                     doc.Delete(cop)
                     delIt.Commit()
@@ -325,6 +330,9 @@ Public Class Familias
             End If
 
         Catch ex As Exception
+            ' Disposing a started transaction rolls it back.
+            If delIt IsNot Nothing Then delIt.Dispose()
+            If doc2 IsNot Nothing Then doc2.Close()
             Return False
         End Try
 
@@ -335,6 +343,7 @@ Public Class Familias
     Public Shared Function CopyWalls(OrigenDoc As Document, TargetDoc As Document, Optional eid As ElementId = Nothing) As ICollection(Of ElementId)
 
         Dim pt As ICollection(Of ElementId) = Nothing
+        Dim transz As Transaction = Nothing
 
         Try
 
@@ -343,12 +352,14 @@ Public Class Familias
 
             Dim cpptions As New CopyPasteOptions()
 
-            Dim transz As New Transaction(TargetDoc, "DalvaLio_1")
+            transz = New Transaction(TargetDoc, "DalvaLio_1")
             transz.Start()
             pt = ElementTransformUtils.CopyElements(OrigenDoc, elendelements, TargetDoc, Transform.Identity, cpptions)
             transz.Commit()
 
         Catch ex As Exception
+            ' The copy is rolled back and Nothing returned, so the caller's delete fails too.
+            If transz IsNot Nothing Then transz.Dispose()
         End Try
 
         Return pt
@@ -447,10 +458,11 @@ Public Class Familias
                 End Using
 
                 Press.Keys("WA")
+                Return True
             End If
         Catch ex As Exception
         End Try
-
+        Return False
     End Function
 
 

@@ -42,6 +42,8 @@ Namespace RevitUtilities
         ''' modeless until close is called.
         ''' </summary>
         Public Sub Show(Optional mensaje As String = Nothing, Optional detalles As String = Nothing, Optional conBoton As Boolean = False)
+            ' A dialog still open modeless is closed first, since a shown form cannot be made modal.
+            If conBoton AndAlso dialogo IsNot Nothing Then close()
             If dialogo Is Nothing Then
                 dialogo = New Frm_MessageBox()
             End If
@@ -66,6 +68,8 @@ Namespace RevitUtilities
         End Sub
 
         Private Function getPosition(dial As Form) As Point
+            ' Without a parent the dialog is centred on the screen.
+            If padre Is Nothing Then Return New Point(CInt((Screen.PrimaryScreen.WorkingArea.Width - dial.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Height - dial.Height) / 2))
             Dim padrShowRoom As Point = padre.Location
             Dim padreSize As Size = padre.Size
             ' Centres dial on padre: padre at (100,50) sized 800x600 puts a 400x200 dialog at
