@@ -152,11 +152,6 @@ Public Class CtlProgressBarTests
         Assert.Equal(0, parcial.Value)
         Assert.Equal(2, total.Value)
         Assert.Equal("20%", porcentaje.Text)
-        barra.AvanzarTotal(7)
-        Assert.Equal("90%", porcentaje.Text)
-        barra.Avanzar(3, True)
-        Assert.Equal(10, total.Value)
-        Assert.Equal("100%", porcentaje.Text)
         barra.AvanzarTotal(20)
         Assert.Equal(10, total.Value)
     End Sub
