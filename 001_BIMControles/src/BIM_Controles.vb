@@ -134,7 +134,7 @@ Public Class PIMCheckBox
     ''' <summary>
     ''' Style and image are applied once the handle exists and again whenever it is recreated.
     ''' </summary>
-    Private Sub PIMRadioButton_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.HandleCreated
+    Private Sub PIMCheckBox_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.HandleCreated
 
         Inicializo()
 
@@ -155,13 +155,13 @@ Public Class PIMCheckBox
                     .CheckedBackColor = Color.White
 
                 End With
-                MyClass.Margin = New Padding(0)
-                MyClass.Padding = New Padding(0)
-                MyClass.Cursor = Cursors.Hand
+                Me.Margin = New Padding(0)
+                Me.Padding = New Padding(0)
+                Me.Cursor = Cursors.Hand
 
                 ' The placeholder image is replaced by Actualizar according to Checked and Small.
-                MyClass.Image = My.Resources.CheckOff
-                MyClass.BackColor = Color.Transparent
+                Me.Image = My.Resources.CheckOff
+                Me.BackColor = Color.Transparent
 
                 Actualizar()
 
@@ -204,7 +204,7 @@ Public Class PIMCheckBox
         End If
 
     End Sub
-    Private Sub PIMRadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.CheckedChanged
+    Private Sub PIMCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.CheckedChanged
 
         Me.Actualizar()
 

@@ -121,12 +121,12 @@ Public Class PIMRecintos
     ''' <summary>
     ''' Esta funcion se usa para sincronizar los muros con los recintos seleccionados en la ventana que se esta usando
     ''' </summary>
-    Public Sub setCurrent(ByVal _current As String)
+    Public Sub setCurrent(ByVal nombre As String)
         ' current changes even when no button matches, and then WallSelected is not raised.
-        current = _current
+        current = nombre
         For Each Rb As PIMRadioButton In Controlador.Controls
             ' This compare is case-sensitive, unlike SearchRecinto.
-            If Rb.Text = _current Then
+            If Rb.Text = nombre Then
                 ' Checking a button raises CheckedChanged, so syncing from the host also raises
                 ' WallSelected back to it.
                 Rb.Checked = True
@@ -150,11 +150,11 @@ Public Class PIMRecintos
             Next
             ' If userNames is Nothing, this line throws and the empty Catch ends the search, so
             ' only the direct match above applies.
-            For Each _name As String In Me.userNames.Keys
-                If _name.ToLower = Value.ToLower Then
-                    Dim _mappedName As String = Me.userNames(_name)
+            For Each nombre As String In Me.userNames.Keys
+                If nombre.ToLower = Value.ToLower Then
+                    Dim nombreMapeado As String = Me.userNames(nombre)
                     For Each Rb As PIMRadioButton In Controlador.Controls
-                        If Rb.Text.ToLower = _mappedName.ToLower Then
+                        If Rb.Text.ToLower = nombreMapeado.ToLower Then
                             Rb.Checked = True
                             Exit For
                         End If
