@@ -26,10 +26,9 @@ Public Class PIMListaMuros
         listaFiltrada = New List(Of BIMUtilidades.Solution)
 
         'Correción del espacio inicial ocupado por el ScrollBar
-        Dim sbw As Integer = SystemInformation.VerticalScrollBarWidth
         ' Right padding reserves the scrollbar's width so the items keep the same width once the
         ' vertical bar appears.
-        Listado.Padding = New Padding(0, 0, sbw, 0)
+        Listado.Padding = New Padding(0, 0, SystemInformation.VerticalScrollBarWidth, 0)
         Listado.HorizontalScroll.Visible = False
     End Sub
 

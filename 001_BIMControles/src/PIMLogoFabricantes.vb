@@ -28,9 +28,7 @@ Public Class PIMLogoFabricantes
         If logoActual > 7 Then
             logoActual = 0
         End If
-        Dim nuevaImage As Image = logos(logoActual)
-
-        Fondo.Image = nuevaImage
+        Fondo.Image = logos(logoActual)
         Fondo.Refresh()
 
     End Sub

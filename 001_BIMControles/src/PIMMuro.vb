@@ -48,11 +48,11 @@ Public Class PIMMuro
         espesorA.Text = valor.espesor
         Me.Solution = valor
     End Sub
-    Private Sub Cerramiento_Load(sender As Object, e As EventArgs) Handles Me.Load
-        For Each c In Me.Controls
+    Private Sub PIMMuro_Load(sender As Object, e As EventArgs) Handles Me.Load
+        For Each c As Control In Me.Controls
             ' Only direct children present at Load get the handler, so clicks on the bare card
             ' background never toggle.
-            AddHandler CType(c, Control).Click, AddressOf ClickControl
+            AddHandler c.Click, AddressOf ClickControl
         Next
     End Sub
     Private Sub ClickControl(sender As Object, e As EventArgs)
@@ -68,8 +68,7 @@ Public Class PIMMuro
             If (_activo) Then
                 col = colorOn
             End If
-            For Each c In Me.Controls
-                Dim ctrl As Control = CType(c, Control)
+            For Each ctrl As Control In Me.Controls
                 ' Any non-Nothing Tag, not only "NOCOLOR", keeps a child's own colour, so the
                 ' orange divider panels stay orange.
                 If (ctrl.Tag Is Nothing) Then ctrl.BackColor = col

@@ -47,12 +47,10 @@ Public Class PRIMProfits
                 Me.SplitSuperficie.Panel2Collapsed = False
                 Me.SplitAhorro.Panel1Collapsed = True
                 Me.SplitSuperficie.Panel1Collapsed = True
-                Dim resultadoAhorro = AhorroTot
-                resultadoAhorro = resultadoAhorro * AreaMuros
+                Dim resultadoAhorro = AhorroTot * AreaMuros
                 Me.ahorroTotal.Text = String.Format("{0:0.00}", resultadoAhorro) & " €"
-                Dim resultadoSuper = SuperTot
                 ' Example: SuperTot 5 and LongitudMuros 40 give 5 × 40 / 100 = "2.00 m²".
-                resultadoSuper = resultadoSuper * LongitudMuros / 100
+                Dim resultadoSuper = SuperTot * LongitudMuros / 100
                 Me.SuperficieTotal.Text = String.Format("{0:0.00}", resultadoSuper) & " m²"
                 ' From here the public fields hold project totals, not per-unit values.
                 AhorroTot = resultadoAhorro
