@@ -22,7 +22,7 @@ Public Class RalreroButton
         none = -1
     End Enum
 
-    Dim _sucess As Color = Color.FromArgb(144, 206, 0)
+    Dim _success As Color = Color.FromArgb(144, 206, 0)
     Dim _primary As Color = Color.FromArgb(66, 139, 202)
     Dim _disabled As Color = Color.FromArgb(160, 160, 160)
     Dim _talbeto As Color = Color.FromArgb(26, 39, 50)
@@ -169,7 +169,7 @@ Public Class RalreroButton
             If (_predefineColor <> PredefinedColors.none) Then
                 Select Case _predefineColor
                     Case PredefinedColors.succes
-                        _NewColor = _sucess
+                        _NewColor = _success
                     Case PredefinedColors.primary
                         _NewColor = _primary
                     Case PredefinedColors.Talbeto

@@ -41,18 +41,18 @@ Public Class dwg
                         ' The bit count and the image size are read from the image's own header.
                         fstream.Seek(imageStart, SeekOrigin.Begin)
                         binReader.ReadBytes(14)
-                        Dim huser As UShort = binReader.ReadUInt16()
+                        Dim bitCount As UShort = binReader.ReadUInt16()
                         binReader.ReadBytes(4)
-                        Dim hcol As UInteger = binReader.ReadUInt32()
+                        Dim pixelDataSize As UInteger = binReader.ReadUInt32()
                         fstream.Seek(imageStart, SeekOrigin.Begin)
 
-                        Dim hpica As Byte() = binReader.ReadBytes(imageSize)
+                        Dim imageData As Byte() = binReader.ReadBytes(imageSize)
                         Dim palsize As UInteger
                         ' 16 o 256 cols
-                        If huser < 9 Then
-                            ' The palette takes 4 bytes per colour: huser 8 gives 256 × 4 = 1024
-                            ' bytes, and huser 4 gives 64.
-                            palsize = CUInt((Math.Pow(2, huser) * 4))
+                        If bitCount < 9 Then
+                            ' The palette takes 4 bytes per colour: bitCount 8 gives 256 × 4 = 1024
+                            ' bytes, and bitCount 4 gives 64.
+                            palsize = CUInt((Math.Pow(2, bitCount) * 4))
                         Else
                             palsize = 0
                         End If
@@ -65,11 +65,11 @@ Public Class dwg
                                 ' words and pixel offset. 54 is this header plus the 40-byte info
                                 ' header.
                                 stmW.Write(CUShort(&H4D42))
-                                stmW.Write(54UI + palsize + hcol)
+                                stmW.Write(54UI + palsize + pixelDataSize)
                                 stmW.Write(CUShort(0))
                                 stmW.Write(CUShort(0))
                                 stmW.Write(54UI + palsize)
-                                stmW.Write(hpica)
+                                stmW.Write(imageData)
                                 Dim retImg As New Bitmap(msin)
                                 retImg.MakeTransparent()
                                 Return retImg
