@@ -19,8 +19,8 @@ Public Class Dialogos
                 ' True marks the control. False resets it only while its back colour is still the
                 ' marking colour, so colours set elsewhere are kept.
                 If value = True Then
-                    .BackColor = Color.AliceBlue
-                    .ForeColor = Color.Crimson
+                    .BackColor = colorfondo
+                    .ForeColor = colorLetra
                 Else
                     If .BackColor = colorfondo Then
                         ' CasillaTexto gets Color.Empty so it takes the inherited colour. A

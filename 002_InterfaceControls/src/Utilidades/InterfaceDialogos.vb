@@ -36,9 +36,7 @@ Public Class InterfaceDialogos
         Dim typeF As FontFamily = cont.Font.FontFamily
         Try
             Dim forma = cont.TopLevelControl
-            Dim formt As MyForm
             If TypeOf (forma) Is MyForm Then
-                formt = CType(forma, MyForm)
                 typeF = New FontFamily("Microsoft Sans Serif")
             End If
         Catch ex As Exception

@@ -49,7 +49,6 @@ Public Class Numeros
         Dim mitad, n As Single
         Dim s As Integer
         mitad = frac / 2
-        n = num / frac
         ' Integer conversion rounds to nearest, so n can be negative; both branches still land on
         ' a multiple of frac. Quotients outside the Integer range throw OverflowException.
         s = num / frac
@@ -67,7 +66,7 @@ Public Class Numeros
             Dim ci As CultureInfo = System.Globalization.CultureInfo.InvariantCulture
             ' A comma is taken as the decimal point, as "." is in the invariant culture. As a
             ' Single, digits beyond about seven significant figures are lost.
-            Dim nuu = Convert.ToSingle(value.Replace(",", "."), ci)
+            Dim numero = Convert.ToSingle(value.Replace(",", "."), ci)
 
             ' A precision of 2 gives "#0.00". The result always uses "." whatever the locale.
             Dim mask As String = "#0."
@@ -76,10 +75,10 @@ Public Class Numeros
             Next
 
             ' Keeps the minus sign on input that parses to zero, such as "-0".
-            If nuu = 0 And value.Contains("-") Then
+            If numero = 0 And value.Contains("-") Then
                 negative = True
             End If
-            value = Format(nuu, mask)
+            value = Format(numero, mask)
             If value.Contains(",") Then
                 value = value.Replace(",", ".")
             End If
