@@ -151,24 +151,22 @@ Public Class Familias
     ''' metres, the sum of values already rounded to two decimals per wall. Length is the sum of
     ''' each wall's internal length rounded to two decimals.
     ''' </summary>
-    Public Shared Function GetAreaAndLongitudWalls(familie As String, ByRef area As Double, ByRef longitud As Double) As Integer
+    Public Shared Function GetAreaAndLongitudWalls(familia As String, ByRef area As Double, ByRef longitud As Double) As Integer
 
         Try
             Dim doc As Document = ApplicationRevit.getCurrentDocument()
-            Dim walls As List(Of Wall) = getAllWallsOfType(doc, familie)
+            Dim walls As List(Of Wall) = getAllWallsOfType(doc, familia)
             ' If the search failed and returned Nothing, area and longitud keep the values passed
             ' in.
             If walls IsNot Nothing Then
 
                 area = 0
                 For Each wall In walls
-                    Dim area1 As Double = Familias.getAreaFromWall(doc, wall)
-                    area = area + area1
+                    area = area + Familias.getAreaFromWall(doc, wall)
                 Next
                 longitud = 0
                 For Each wall In walls
-                    Dim longitud1 As Double = Familias.getLengthFromWall(doc, wall)
-                    longitud = longitud + longitud1
+                    longitud = longitud + Familias.getLengthFromWall(doc, wall)
                 Next
 
                 Return walls.Count
@@ -193,9 +191,9 @@ Public Class Familias
         Try
             Dim selection As ICollection(Of ElementId) = ApplicationRevit.commandData.Application.ActiveUIDocument.Selection.GetElementIds
             If selection.Count = 0 Then
-                Dim selection_ As Reference = ApplicationRevit.commandData.Application.ActiveUIDocument.Selection.PickObject(ObjectType.Element, "seleccione los muros para asignar la solución de Quasario o [Escape] para terminar")
-                If selection_ IsNot Nothing Then
-                    idElement = selection_.ElementId
+                Dim referencia As Reference = ApplicationRevit.commandData.Application.ActiveUIDocument.Selection.PickObject(ObjectType.Element, "seleccione los muros para asignar la solución de Quasario o [Escape] para terminar")
+                If referencia IsNot Nothing Then
+                    idElement = referencia.ElementId
                 End If
             Else
                 For Each eId In selection
@@ -206,9 +204,9 @@ Public Class Familias
             End If
 
             If idElement IsNot Nothing Then
-                Dim elemtype As Element = doc.GetElement(idElement)
-                If TypeOf (elemtype) Is Wall Then
-                    wall = CType(elemtype, Wall)
+                Dim elemento As Element = doc.GetElement(idElement)
+                If TypeOf (elemento) Is Wall Then
+                    wall = CType(elemento, Wall)
                 End If
             End If
         Catch ex As Exception
@@ -274,8 +272,8 @@ Public Class Familias
         Dim list As New List(Of Wall)
 
         Try
-            Dim list2 As IList(Of Element) = New FilteredElementCollector(doc).OfClass(GetType(Wall)).ToElements()
-            For Each e As Element In list2
+            Dim elementos As IList(Of Element) = New FilteredElementCollector(doc).OfClass(GetType(Wall)).ToElements()
+            For Each e As Element In elementos
                 Dim wall As Wall = CType(e, Wall)
                 If wall.WallType.Name.ToUpper() = typeName.ToUpper Then
                     list.Add(wall)
@@ -294,7 +292,6 @@ Public Class Familias
         ' The family name doubles as the file name: a type "X" is looked for as families\X.rte
         ' under the add-in folder.
         Dim filename As String = Directories.PathAddinRevit + "\families\" + FamilyName + ".rte"
-        Dim path As Boolean = My.Computer.FileSystem.FileExists(filename)
         Dim doc2 As Document = Nothing
         Dim delIt As Transaction = Nothing
 
@@ -315,10 +312,7 @@ Public Class Familias
                 If list.Count > 0 Then
                     ' Only the first wall found in the template is copied, so the template is
                     ' expected to hold one wall of the wanted type.
-                    Dim id As Integer = CInt(list.Item(0).Id.ToString())
-                    Dim id1 As New ElementId(id)
-
-                    Dim cop As ICollection(Of ElementId) = CopyWalls(doc2, doc, id1)
+                    Dim cop As ICollection(Of ElementId) = CopyWalls(doc2, doc, list.Item(0).Id)
 
                     delIt = New Transaction(doc, "DalvaLio_1")
                     delIt.Start()
@@ -342,27 +336,27 @@ Public Class Familias
 
     Public Shared Function CopyWalls(OrigenDoc As Document, TargetDoc As Document, Optional eid As ElementId = Nothing) As ICollection(Of ElementId)
 
-        Dim pt As ICollection(Of ElementId) = Nothing
-        Dim transz As Transaction = Nothing
+        Dim copiados As ICollection(Of ElementId) = Nothing
+        Dim trans As Transaction = Nothing
 
         Try
 
-            Dim elendelements As ICollection(Of ElementId) = New List(Of ElementId)()
-            elendelements.Add(eid)
+            Dim elementos As ICollection(Of ElementId) = New List(Of ElementId)()
+            elementos.Add(eid)
 
-            Dim cpptions As New CopyPasteOptions()
+            Dim opciones As New CopyPasteOptions()
 
-            transz = New Transaction(TargetDoc, "DalvaLio_1")
-            transz.Start()
-            pt = ElementTransformUtils.CopyElements(OrigenDoc, elendelements, TargetDoc, Transform.Identity, cpptions)
-            transz.Commit()
+            trans = New Transaction(TargetDoc, "DalvaLio_1")
+            trans.Start()
+            copiados = ElementTransformUtils.CopyElements(OrigenDoc, elementos, TargetDoc, Transform.Identity, opciones)
+            trans.Commit()
 
         Catch ex As Exception
             ' The copy is rolled back and Nothing returned, so the caller's delete fails too.
-            If transz IsNot Nothing Then transz.Dispose()
+            If trans IsNot Nothing Then trans.Dispose()
         End Try
 
-        Return pt
+        Return copiados
 
     End Function
 
@@ -497,14 +491,14 @@ Public Class Familias
                             If theElem.UniqueId = Mywall.UniqueId Then
 
                                 If Not list.Contains(e.Name) Then
-                                    Dim n1 As String = e.Name
-                                    Dim n2 As String = e.Number
+                                    Dim nombre As String = e.Name
+                                    Dim numero As String = e.Number
                                     ' Room.Name includes the room number, so " " plus the number
                                     ' is stripped to compare and list bare names; two rooms with
                                     ' the same bare name count once.
-                                    n1 = n1.Replace(" " + n2, "")
-                                    If Not list.Contains(n1) Then
-                                        list.Add(n1)
+                                    nombre = nombre.Replace(" " + numero, "")
+                                    If Not list.Contains(nombre) Then
+                                        list.Add(nombre)
 
                                         If list.Count > 1 Then
                                             Return list
