@@ -48,25 +48,25 @@ Public Class Frm_AsignarFamilia
     End Sub
     Private Sub GestionValores(escribir As Boolean)
         Try
-            Dim nAtpath As String = hkeyReg & "\Valores"
+            Dim dir As String = hkeyReg & "\Valores"
             Dim reg As New InterfaceControls.RegWin(True)
             If escribir Then
                 ' In auto mode the room choices are not kept here; BtnAceptar_Click stores them
                 ' under NombresUsuario instead.
                 If Not RecintoA.isAuto Then
-                    reg.Escribir_Valor(nAtpath, "recintoA", RecintoA.current, False, False, True)
-                    reg.Escribir_Valor(nAtpath, "recintoB", RecintoB.current, False, False, True)
+                    reg.Escribir_Valor(dir, "recintoA", RecintoA.current, False, False, True)
+                    reg.Escribir_Valor(dir, "recintoB", RecintoB.current, False, False, True)
                 End If
-                reg.Escribir_Valor(nAtpath, "mismoUso", IIf(MismoUso.Checked, "1", "0"), False, False, True)
+                reg.Escribir_Valor(dir, "mismoUso", IIf(MismoUso.Checked, "1", "0"), False, False, True)
             Else
                 Dim mu As String
                 If Not RecintoA.isAuto Then
-                    Dim rea As String = reg.Leer_Valor(nAtpath, "recintoA", False, False)
+                    Dim rea As String = reg.Leer_Valor(dir, "recintoA", False, False)
                     RecintoA.setCurrent(IIf(rea IsNot Nothing, rea, RecintoA.current))
-                    Dim reb As String = reg.Leer_Valor(nAtpath, "recintoB", False, False)
+                    Dim reb As String = reg.Leer_Valor(dir, "recintoB", False, False)
                     RecintoB.setCurrent(IIf(reb IsNot Nothing, reb, RecintoB.current))
                 End If
-                mu = reg.Leer_Valor(nAtpath, "mismoUso", False, False)
+                mu = reg.Leer_Valor(dir, "mismoUso", False, False)
                 ' Any value other than "1", including a missing one, leaves the box unchecked.
                 MismoUso.Checked = IIf(mu = "1", True, False)
             End If
@@ -145,7 +145,7 @@ Public Class Frm_AsignarFamilia
         Try
             ' Panel2 holds the "not found" message, so it is shown, and the details panel hidden,
             ' exactly when wallFind is Nothing.
-            PanelDatosMuro.Panel2Collapsed = Convert.ToBoolean(IIf(wallFind Is Nothing, False, True))
+            PanelDatosMuro.Panel2Collapsed = wallFind IsNot Nothing
             PanelDatosMuro.Panel1Collapsed = Not PanelDatosMuro.Panel2Collapsed
             If wallFind IsNot Nothing Then
                 FillDataOfWall(wallFind)

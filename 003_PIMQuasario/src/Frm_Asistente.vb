@@ -214,9 +214,8 @@ Public Class Frm_Asistente
                 Dim file = My.Computer.FileSystem.OpenTextFileWriter(savingPath, False, System.Text.Encoding.Default)
                 file.WriteLine(text)
                 file.Close()
-                Dim dlgEscribirNewModel As New RevitUtilities.Working(Me)
-                dlgEscribirNewModel = New RevitUtilities.Working(Me)
-                dlgEscribirNewModel.Show("La memoria justificativa para el CTE DB-HR ha sido creada correctamente. Ahora se abrirá en pantalla.", Nothing, True)
+                Dim dlgMemoria As New RevitUtilities.Working(Me)
+                dlgMemoria.Show("La memoria justificativa para el CTE DB-HR ha sido creada correctamente. Ahora se abrirá en pantalla.", Nothing, True)
 
                 ' y abrir el tío
                 Process.Start(savingPath)
@@ -240,10 +239,10 @@ Public Class Frm_Asistente
                 ' buscamos la familia que quiere cambiar
                 Dim nameFam = stepWizard.familia
                 Dim nameMuro = stepWizard.muro
-                Dim path As String = Familias.PIMSolutions(nameMuro).ArchivoFamilia
+                Dim archivoFamilia As String = Familias.PIMSolutions(nameMuro).ArchivoFamilia
                 ' If one step throws, the families changed in earlier steps stay changed, and the
                 ' function returns False so the form stays open.
-                Familias.ChangeFamilyInModel(ApplicationRevit.getCurrentDocument, nameFam, path)
+                Familias.ChangeFamilyInModel(ApplicationRevit.getCurrentDocument, nameFam, archivoFamilia)
             Next
             dlgIniciando.close(0)
             dlgIniciando = New RevitUtilities.Working(Me)
@@ -280,11 +279,11 @@ Public Class Frm_Asistente
             ' While loading, pasos may not yet hold the current step. Step 4 has no CTE threshold.
             If loading Or pasoActual = 4 Then Return
             Dim stepPaso = pasos(pasoActual)
-            Dim cteYO = stepPaso.CTE
+            Dim cteMinimo = stepPaso.CTE
             ' A step passes when the wall's acoustic value reaches the step's CTE minimum, for
             ' example 54 against 50 on step 2. With no wall selected, the step always shows as
             ' failing.
-            If muro IsNot Nothing AndAlso muro.Solution.acustica >= cteYO Then
+            If muro IsNot Nothing AndAlso muro.Solution.acustica >= cteMinimo Then
                 ImagenCTE.Image = stepPaso.imageCTEon
                 PanelCTE.Panel2Collapsed = False
                 PanelCTE.Panel1Collapsed = True

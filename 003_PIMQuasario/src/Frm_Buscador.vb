@@ -162,7 +162,7 @@ Public Class Frm_Buscador
     Private Sub DownUsos_Click(sender As Object, e As EventArgs) Handles DownUsos.Click
         Try
             Dim listadoUsos As New Frm_ListadoUsos
-            Dim pos As Point = New Point(Me.ValorUso.Parent.PointToScreen(Me.ValorUso.Location))
+            Dim pos As Point = Me.ValorUso.Parent.PointToScreen(Me.ValorUso.Location)
             pos.Y = pos.Y + Me.DownUsos.Height - 2
             With listadoUsos
                 .usoSelected = Me.ValorUso.Text
@@ -326,9 +326,9 @@ Public Class Frm_Buscador
                 If currentEspesor < espesorMinimo Then espesorMinimo = currentEspesor
                 If currentEspesor > espesorMax Then espesorMax = currentEspesor
 
-                Dim currentAcusctica As Integer = solution.acustica
-                If currentAcusctica < acusticaMinima Then acusticaMinima = currentAcusctica
-                If currentAcusctica > acusticaMax Then acusticaMax = currentAcusctica
+                Dim currentAcustica As Integer = solution.acustica
+                If currentAcustica < acusticaMinima Then acusticaMinima = currentAcustica
+                If currentAcustica > acusticaMax Then acusticaMax = currentAcustica
             Next
 
             ' Each slider's range spans the lowest to the highest value across all solutions.

@@ -30,18 +30,18 @@ Public Class ApplicationRevit
     End Function
 
     Public Shared Function GetRevitWindowHandle() As NativeWindow
-        Dim Nvtn As New NativeWindow ' create new NativeWindow object 
+        Dim ventanaRevit As New NativeWindow ' create new NativeWindow object 
         Try
             ' Takes the first process named Revit; if none exists or the lookup fails, the window
             ' comes back without a handle.
             Dim proc() As Process = Process.GetProcessesByName("Revit")
             If proc.Length > 0 Then
                 Dim RevitHandle As IntPtr = proc(0).MainWindowHandle
-                Nvtn.AssignHandle(RevitHandle)
+                ventanaRevit.AssignHandle(RevitHandle)
             End If
         Catch ex As Exception
         End Try
-        Return Nvtn ' return and NativeWindow 
+        Return ventanaRevit ' return and NativeWindow 
     End Function
 
     Public Shared Sub ShowInternetPage(pagina As String)

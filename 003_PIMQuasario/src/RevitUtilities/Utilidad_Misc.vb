@@ -70,11 +70,11 @@ Namespace RevitUtilities
         Private Function getPosition(dial As Form) As Point
             ' Without a parent the dialog is centred on the screen.
             If padre Is Nothing Then Return New Point(CInt((Screen.PrimaryScreen.WorkingArea.Width - dial.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Height - dial.Height) / 2))
-            Dim padrShowRoom As Point = padre.Location
+            Dim padreLocation As Point = padre.Location
             Dim padreSize As Size = padre.Size
             ' Centres dial on padre: padre at (100,50) sized 800x600 puts a 400x200 dialog at
             ' (300,250).
-            Return New Point(CInt(padrShowRoom.X + (padreSize.Width - dial.Width) / 2), CInt(padrShowRoom.Y + (padreSize.Height - dial.Height) / 2))
+            Return New Point(CInt(padreLocation.X + (padreSize.Width - dial.Width) / 2), CInt(padreLocation.Y + (padreSize.Height - dial.Height) / 2))
         End Function
 
         ''' <summary>
