@@ -380,7 +380,7 @@ Public Class BandaSuperior
     Private MoviendoForm As Boolean = False
     Private onFullScreen As Boolean
     Private maximized As Boolean
-    Private Sub panel1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub BandaSuperior_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
         ' Only a band placed directly on a form moves it.
         If e.Button = MouseButtons.Left AndAlso MyForm IsNot Nothing Then
             MoviendoForm = True
@@ -391,10 +391,10 @@ Public Class BandaSuperior
             posY = Cursor.Position.Y - MyForm.Top
         End If
     End Sub
-    Private Sub panel1_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub BandaSuperior_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
         MoviendoForm = False
     End Sub
-    Private Sub panel1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub BandaSuperior_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
         If MoviendoForm Then
             ' Checking the button again stops the drag if MouseUp was never received.
             If e.Button = MouseButtons.Left Then
@@ -563,14 +563,14 @@ Public Class BandaSuperior
 
 
                 ' Created and disposed on every paint.
-                Dim fontBig11x As New Font(New FontFamily("Arial"), 7, FontStyle.Italic)
-                Dim SizeLx As SizeF = e.Graphics.MeasureString(_Version, fontBig11x)
+                Dim fuenteVersion As New Font(New FontFamily("Arial"), 7, FontStyle.Italic)
+                Dim tamanoVersion As SizeF = e.Graphics.MeasureString(_Version, fuenteVersion)
                 ' Keeps the version 2 px from the right and 1 px from the bottom. With width 800
                 ' and text 40 wide, X = 758.
-                posVersionX = (rect.Width - SizeLx.Width - 2)
-                posVersionY = (rect.Height - SizeLx.Height - 1)
-                e.Graphics.DrawString(_Version, fontBig11x, Brushes.Brown, posVersionX, posVersionY)
-                fontBig11x.Dispose()
+                posVersionX = (rect.Width - tamanoVersion.Width - 2)
+                posVersionY = (rect.Height - tamanoVersion.Height - 1)
+                e.Graphics.DrawString(_Version, fuenteVersion, Brushes.Brown, posVersionX, posVersionY)
+                fuenteVersion.Dispose()
 
             End If
 

@@ -84,7 +84,7 @@ Public Class RalreroGroupBox
             End If
         End Set
     End Property
-    Dim _fontTitle As Font = New Font("Microsoft San serif", 9.75!, FontStyle.Bold)
+    Dim _fontTitle As Font = New Font("Microsoft Sans Serif", 9.75!, FontStyle.Bold)
     Dim _fontTitlePropia As Boolean = False
 
     Dim GlobalFont As FontFamily
@@ -124,7 +124,7 @@ Public Class RalreroGroupBox
         SetStyle(ControlStyles.DoubleBuffer, True)
         SetStyle(ControlStyles.AllPaintingInWmPaint, True)
     End Sub
-    Private Sub GroupBox_Disposed(ByVal sender As Object, _
+    Private Sub RalreroGroupBox_Disposed(ByVal sender As Object, _
            ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             ' The title font is disposed with the control, so a Font given to FontTitle must not
@@ -135,7 +135,7 @@ Public Class RalreroGroupBox
         End Try
     End Sub
 
-    Private Sub BarraSup_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
+    Private Sub RalreroGroupBox_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         Try
             Me.BackColor = Color.Transparent
             ' FontTitle becomes a regular-style copy of Font and BackColorGroup a light grey,
