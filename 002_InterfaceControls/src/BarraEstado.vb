@@ -186,7 +186,7 @@ Public Class BarraEstado
 
             Me.BackColor = InterfaceControls.Utilidades.InterfaceDialogos.Negro
             Me.ForeColor = Color.White
-            Me.Height = 28
+            Me.Height = AlturaBarra
 
 
             ' Si el control ya esta creado no volvemos acrearlo.
@@ -269,7 +269,6 @@ Public Class BarraEstado
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Static s As Boolean = True
         Me.SuspendLayout()
         SuspendLayout()
         MyBase.OnPaintBackground(e)
@@ -300,9 +299,7 @@ Public Class BarraEstado
             sf.Alignment = StringAlignment.Near
             sf.LineAlignment = StringAlignment.Center
 
-            Dim fs As FontStyle = FontStyle.Bold
-
-            Dim FontNomb As New Font("Arial", 8, fs)
+            Dim FontNomb As New Font("Arial", 8, FontStyle.Bold)
 
             e.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
 
@@ -331,7 +328,7 @@ Public Class BarraEstado
         ResumeLayout(False)
     End Sub
 
-    Private Sub BarraSup_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ClientSizeChanged
+    Private Sub BarraEstado_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ClientSizeChanged
         Try
             ' Before HandleCreated the buttons are Nothing, so positioning has to wait.
             If ControlCreado = False Then Exit Sub 'Para que no de problemas

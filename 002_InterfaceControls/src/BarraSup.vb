@@ -383,11 +383,11 @@ Public Class BarraSup
 
 #Region "Mover controll"
 
-    Private Sub panel1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDoubleClick
+    Private Sub BarraSup_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDoubleClick
 
     End Sub
 
-    Private Sub panel1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub BarraSup_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Try
             If e.Button = System.Windows.Forms.MouseButtons.Left Then
                 MoviendoForm = True
@@ -403,11 +403,11 @@ Public Class BarraSup
         End Try
     End Sub
 
-    Private Sub panel1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub BarraSup_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         MoviendoForm = (False)
     End Sub
 
-    Private Sub panel1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub BarraSup_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Try
             If MoviendoForm Then
                 ' The button state is checked as well, so a release missed outside the bar does
@@ -432,21 +432,21 @@ Public Class BarraSup
     ''' <summary>
     ''' Metodo para el boton Minimizar de la ventana
     ''' </summary>
-    Private Sub buttonMin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonMin.Click
+    Private Sub BotonMin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonMin.Click
         Me.MyForm.WindowState = FormWindowState.Minimized
     End Sub
 
     ''' <summary>
     ''' Metodo para el boton cerrar de la ventana
     ''' </summary>
-    Private Sub buttonClos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonCerrar.Click
+    Private Sub BotonCerrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonCerrar.Click
         Me.MyForm.Close()
     End Sub
 
     ''' <summary>
     ''' Metodo para el boton Maximizar de la ventana
     ''' </summary>
-    Private Sub buttonMax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonMax.Click
+    Private Sub BotonMax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotonMax.Click
         ' A form that starts maximized is restored by the first click.
         If maximized OrElse Me.MyForm.WindowState = FormWindowState.Maximized Then
             maximized = False
@@ -475,7 +475,6 @@ Public Class BarraSup
                 Exit Sub
             End If
             Dim posRefX As Integer = 0
-            Dim posRefControlesDad_EL_RetX As Boolean = True
             ' The close button sits 5 px from the right edge. Example: width 400 puts it at x =
             ' 355. A visible max button then goes to 355 - (20 + 10) = 325, and min goes to 295.
             Dim posBtn_cerrar As New Point(Me.Width - Me.BotonCerrar.Width - 5, MargenSupBotones)
@@ -585,7 +584,7 @@ Public Class BarraSup
             Dim tamPantalla As Rectangle = Me.MyForm.Bounds
             ' The bitmap matches the form bounds, and the copy starts at the form's screen
             ' position, so the image covers the form's area of the screen.
-            Dim imagenPantalla As New Drawing.Bitmap(CInt(tamPantalla.Width), CInt(tamPantalla.Height), System.Drawing.Imaging.PixelFormat.Format32bppRgb)
+            Dim imagenPantalla As New Drawing.Bitmap(tamPantalla.Width, tamPantalla.Height, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
             Dim grafico = Graphics.FromImage(imagenPantalla)
 
             grafico.CopyFromScreen(Me.MyForm.Left, Me.MyForm.Top, 0, 0, tamPantalla.Size, CopyPixelOperation.SourceCopy)

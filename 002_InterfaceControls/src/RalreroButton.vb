@@ -129,7 +129,7 @@ Public Class RalreroButton
     ''' Runs on every handle creation and overwrites any FlatStyle, BackColor or border set in the
     ''' designer. Transparent hover and press colours stop the flat style from tinting the button.
     ''' </summary>
-    Private Sub CtlBoton_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
+    Private Sub RalreroButton_HandleCreated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.HandleCreated
         Try
             Me.Cursor = Cursors.Hand
             Me.FlatStyle = System.Windows.Forms.FlatStyle.Flat
@@ -190,7 +190,7 @@ Public Class RalreroButton
                     ' even when the base colour is not.
                     myBrush = New SolidBrush(Color.FromArgb(_NewColor.R - incColor, _NewColor.G - incColor, _NewColor.B - incColor))
                 Catch ex As Exception
-                    myBrush = New SolidBrush(Color.FromArgb(_NewColor.R - 0, _NewColor.G - 0, _NewColor.B - 0))
+                    myBrush = New SolidBrush(Color.FromArgb(_NewColor.R, _NewColor.G, _NewColor.B))
                 End Try
                 ' Compares colour values, so the blue hover applies to any colour equal to
                 ' _talbeto, including one set through Color.
@@ -205,7 +205,7 @@ Public Class RalreroButton
             Try
                 p = New Pen(Color.FromArgb(_NewColor.R - incColor, _NewColor.G - incColor, _NewColor.B - incColor))
             Catch ex As Exception
-                p = New Pen(Color.FromArgb(_NewColor.R - 0, _NewColor.G - 0, _NewColor.B - 0))
+                p = New Pen(Color.FromArgb(_NewColor.R, _NewColor.G, _NewColor.B))
             End Try
 
             If _NewColor = _talbeto And RatonSobre = True Then
@@ -221,8 +221,6 @@ Public Class RalreroButton
             If Me.Image IsNot Nothing Then
                 Me.sizeImage = Me.Image.Size
                 'Vamos a ver si redimensioanmos.
-                Dim MargenInternoVTop As Single = _sizeText.Height
-                Dim MargenImagen As Single = Me.Image.Size.Height + MargenImg
                 Dim ancho As Single = Me.Image.Size.Width
                 Dim alto As Single = Me.Image.Size.Height
                 Dim AnchoCubierto As Single = _sizeText.Width + ancho + MargenImg
@@ -318,7 +316,7 @@ Public Class RalreroButton
         Return path
     End Function
 
-    Private Sub LabelMensaje_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
+    Private Sub RalreroButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave
         Try
             RatonSobre = False
         Catch ex As Exception
@@ -326,7 +324,7 @@ Public Class RalreroButton
         End Try
     End Sub
 
-    Private Sub LabelMensaje_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub RalreroButton_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         Try
             RatonSobre = True
         Catch ex As Exception

@@ -461,9 +461,7 @@ Public Class RegWin
         Dim cadena_d As String
         Try
 
-            Dim CC As String = clave
             lista = Leo_lista_valores(Titulo, no_config, Nothing, True, clave)
-            clave = CC
             If lista Is Nothing Then
                 Return True
             End If
@@ -510,9 +508,7 @@ Public Class RegWin
         Dim cadena_d As String
         Try
 
-            Dim CC As String = clave
             lista = Leo_lista_valores(Titulo, no_config, Nothing, True, clave)
-            clave = CC
             ' A missing source key, or one with no entries, gives Nothing, and that counts as a
             ' successful empty copy.
             If lista Is Nothing Then
