@@ -138,7 +138,7 @@ Public Class CtlProgressBar
             ' This lets pending window messages run so the bars repaint while a long job holds the
             ' UI thread.
             Application.DoEvents()
-            Dim error1 = False
+            Dim desbordado = False
             If BarraParcial.Value < BarraParcial.Maximum Then
                 Try
                     ' A Value outside Minimum..Maximum throws, so an overshoot is clamped to
@@ -146,14 +146,14 @@ Public Class CtlProgressBar
                     BarraParcial.Value = BarraParcial.Value + cantidad
                 Catch ex As Exception
                     BarraParcial.Value = BarraParcial.Maximum
-                    error1 = True
+                    desbordado = True
                 End Try
             Else
-                error1 = True
+                desbordado = True
             End If
             ' When the step bar fills or overflows, it wraps back to Minimum. Only then does the
             ' total bar advance, and only when SumarTotal is set.
-            If error1 = True Or BarraParcial.Value >= BarraParcial.Maximum Then
+            If desbordado = True Or BarraParcial.Value >= BarraParcial.Maximum Then
                 BarraParcial.Value = BarraParcial.Minimum
 
                 If SumarTotal Then
@@ -170,7 +170,7 @@ Public Class CtlProgressBar
     Private Function CalculatePorcentaje()
         ' The total bar's Value already holds every step. For example, Value 50 and Maximum 100
         ' give 50%.
-        Dim porcentage = CInt(Fix((BarraTotal.Value * 100.0) / BarraTotal.Maximum * 1.0))
+        Dim porcentage = CInt(Fix(BarraTotal.Value * 100.0 / BarraTotal.Maximum))
         If porcentage > 100 Then
             porcentage = CInt(Fix(porcentage / 100.0))
         End If
