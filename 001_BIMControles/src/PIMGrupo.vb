@@ -240,9 +240,9 @@ Public Class PIMGrupo
             ' Only left clicks within the top AlturaTitulo pixels count. e.Location is relative to
             ' the control that raised MouseDown, so clicks on a label are tested in that label's
             ' coordinates.
-            Dim v As Rectangle = Me.ClientRectangle
-            v.Height = AlturaTitulo
-            If (e.Button = MouseButtons.Left) AndAlso (v.Contains(e.Location)) Then
+            Dim franjaTitulo As Rectangle = Me.ClientRectangle
+            franjaTitulo.Height = AlturaTitulo
+            If (e.Button = MouseButtons.Left) AndAlso (franjaTitulo.Contains(e.Location)) Then
                 CambioCheck()
             End If
         Catch ex As Exception
